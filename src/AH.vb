@@ -1,0 +1,164 @@
+Imports System.IO
+Public Class AH
+    ''' <summary>
+    ''' The database, Family.txt and Print.txt are relative paths, resolved against the current
+    ''' working directory.
+    ''' </summary>
+    Dim strCS As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=Doctor.mdb"
+    Dim strFamily As String
+    Dim strDocument As String
+    Dim strTab As String = "               "
+
+    'print
+    Dim pd As Drawing.Printing.PrintDocument
+    Dim pf As Font
+    Dim file As TextReader
+    Dim pages As Integer = 0
+
+    Private Sub AH_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        rtbNotes.Clear()
+        getstrFamily()
+        makemultidocument()
+        rtbNotes.Text = strDocument
+    End Sub
+    Private Sub getstrFamily()
+        ' The whole file, including any trailing newline, becomes the family name used in the
+        ' query and heading.
+        Dim infile As IO.FileStream = New IO.FileStream("Family.txt", IO.FileMode.Open, IO.FileAccess.Read)
+        Dim reader As IO.StreamReader = New IO.StreamReader(infile)
+        strFamily = reader.ReadToEnd()
+        reader.Close()
+    End Sub
+    Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
+        'store strDocument in textfile "Print.txt"
+        Dim outfile As FileStream = New FileStream("Print.txt", IO.FileMode.Create, IO.FileAccess.Write)
+        Dim writer As StreamWriter = New StreamWriter(outfile)
+        writer.Write(strDocument)
+        writer.Close()
+
+        Try
+            ' pageprint reads this shared reader line by line, so each page continues where the
+            ' previous page stopped.
+            file = New StreamReader("Print.txt")
+            Try
+                'Setup the print document
+                pd = New Drawing.Printing.PrintDocument
+                ' Millisecond is 0 to 999, so the name is not unique.
+                pd.DocumentName = DateTime.Now.Millisecond.ToString
+                'Add the events to print
+                AddHandler pd.BeginPrint, AddressOf beginprint
+                AddHandler pd.PrintPage, AddressOf pageprint
+                AddHandler pd.EndPrint, AddressOf endprint
+                pd.Print()
+
+            Finally
+                file.Close()
+                If Not pd Is Nothing Then pd.Dispose()
+                If Not pf Is Nothing Then pf.Dispose()
+            End Try
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
+        Me.Focus()
+    End Sub
+    Private Sub pageprint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+        Dim printAreaHeight As Single = 0
+        Dim printAreaWidth, topMargin As Single
+        Dim yPos As Single = 0
+        Dim index As Integer = 0
+        Dim printLine As String
+
+        printAreaWidth = e.MarginBounds.Left
+        topMargin = e.MarginBounds.Top
+        printLine = String.Empty
+
+        ' pages is never reset, so it counts pages across every print job since the form was
+        ' created; only the second page overall gets landscape.
+        pages += 1
+        If pages = 2 Then
+            Try
+                e.PageSettings.Landscape = True
+            Catch ex As Exception
+                e.PageSettings.Landscape = False
+            End Try
+        Else
+            e.PageSettings.Landscape = False
+        End If
+
+        ' Lines per page: the margin height divided by one line's height, e.g. 900 / 15.3 gives
+        ' about 58, so the loop prints at most 59 lines.
+        printAreaHeight = e.MarginBounds.Height / pf.GetHeight(e.Graphics)
+        While index < printAreaHeight
+            printLine = file.ReadLine
+            If printLine Is Nothing Then Exit While
+            yPos = topMargin + (index * pf.GetHeight(e.Graphics))
+            e.Graphics.DrawString(printLine, pf, Brushes.Black, printAreaWidth, yPos, New StringFormat())
+            index += 1
+        End While
+        ' A non-null last line means the page filled before the file ran out, so another page is
+        ' requested.
+        If Not printLine Is Nothing Then
+            e.HasMorePages = True
+        Else
+            e.HasMorePages = False
+        End If
+    End Sub
+    Private Sub endprint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
+        'no longer need the font
+        pf.Dispose()
+    End Sub
+    Private Sub beginprint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
+        'Setup the page
+        Dim ps As Drawing.Printing.PageSettings = pd.DefaultPageSettings
+        'Setup the font used to print
+
+        pf = New Font("Times New Roman", 10)
+    End Sub
+
+    Private Sub makemultidocument()
+        strDocument = strFamily + " Appointment Lists  " + CStr(Today) + vbNewLine + vbNewLine
+        'search for appointments with condition
+        Dim strSearchCondition As String = "SELECT * FROM Appointments WHERE Family=?"
+        'define ADO objects
+        Dim cmdADO As OleDb.OleDbCommand
+        Dim cnADO As New OleDb.OleDbConnection(strCS)
+        cnADO.Open()
+        cmdADO = New OleDb.OleDbCommand(strSearchCondition, cnADO)
+        ' OleDb matches ? placeholders by position, so the order of added parameters matters, not
+        ' the name.
+        cmdADO.Parameters.AddWithValue("Family", strFamily)
+        'use DataReader to extract data
+        Dim _recordList As OleDb.OleDbDataReader = cmdADO.ExecuteReader()
+        Dim i As Integer
+        While _recordList.Read()
+            ' Runs 0 to 50 inclusive, giving a 51-dash separator.
+            For i = 0 To 50
+                strDocument += "-"
+            Next
+            strDocument += vbNewLine
+            ' CStr throws on a DBNull field, so an empty column stops the load.
+            strDocument += CStr(_recordList("Doctor")) & vbNewLine
+            strDocument += CStr(_recordList("Address")) & vbNewLine
+            strDocument += CStr(_recordList("Date")) & vbNewLine
+            strDocument += CStr(_recordList("Time")) & vbNewLine
+            strDocument += CStr(_recordList("Phone")) & vbNewLine
+            strDocument += CStr(_recordList("Reason")) & vbNewLine
+            strDocument += CStr(_recordList("DateAdded")) & vbNewLine
+            If CStr(_recordList("Delete")) = "Yes" Then
+                strDocument += "Appointment Deleted and was originally added on " & CStr(_recordList("AddDate")) & vbNewLine
+            End If
+        End While
+        _recordList.Close()
+        cnADO.Close()
+        For i = 0 To 50
+            strDocument += "-"
+        Next
+        strDocument += vbNewLine + vbNewLine
+    End Sub
+
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        Main.Focus()
+        Me.Close()
+    End Sub
+
+End Class

@@ -1,0 +1,234 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class DI
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.rtbNotes = New System.Windows.Forms.RichTextBox()
+        Me.lblDate = New System.Windows.Forms.Label()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.btnDelete = New System.Windows.Forms.Button()
+        Me.tbTDoctor = New System.Windows.Forms.TextBox()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.tbSDoctor = New System.Windows.Forms.TextBox()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.tbDoctor = New System.Windows.Forms.TextBox()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.tbIllness = New System.Windows.Forms.TextBox()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.lbName = New System.Windows.Forms.ListBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.btnClose = New System.Windows.Forms.Button()
+        Me.SuspendLayout()
+        '
+        'rtbNotes
+        '
+        Me.rtbNotes.Location = New System.Drawing.Point(308, 211)
+        Me.rtbNotes.Name = "rtbNotes"
+        Me.rtbNotes.ReadOnly = True
+        Me.rtbNotes.Size = New System.Drawing.Size(204, 110)
+        Me.rtbNotes.TabIndex = 79
+        Me.rtbNotes.Text = ""
+        '
+        'lblDate
+        '
+        Me.lblDate.AutoSize = True
+        Me.lblDate.ForeColor = System.Drawing.Color.Blue
+        Me.lblDate.Location = New System.Drawing.Point(305, 445)
+        Me.lblDate.Name = "lblDate"
+        Me.lblDate.Size = New System.Drawing.Size(30, 13)
+        Me.lblDate.TabIndex = 78
+        Me.lblDate.Text = "Date"
+        '
+        'Label7
+        '
+        Me.Label7.AutoSize = True
+        Me.Label7.ForeColor = System.Drawing.Color.Blue
+        Me.Label7.Location = New System.Drawing.Point(305, 415)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(73, 13)
+        Me.Label7.TabIndex = 77
+        Me.Label7.Text = "Date Deleted:"
+        '
+        'btnDelete
+        '
+        Me.btnDelete.ForeColor = System.Drawing.Color.Blue
+        Me.btnDelete.Location = New System.Drawing.Point(437, 415)
+        Me.btnDelete.Name = "btnDelete"
+        Me.btnDelete.Size = New System.Drawing.Size(75, 23)
+        Me.btnDelete.TabIndex = 76
+        Me.btnDelete.Text = "Delete"
+        Me.btnDelete.UseVisualStyleBackColor = True
+        '
+        'tbTDoctor
+        '
+        Me.tbTDoctor.Location = New System.Drawing.Point(308, 389)
+        Me.tbTDoctor.Name = "tbTDoctor"
+        Me.tbTDoctor.ReadOnly = True
+        Me.tbTDoctor.Size = New System.Drawing.Size(204, 20)
+        Me.tbTDoctor.TabIndex = 75
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.ForeColor = System.Drawing.Color.Blue
+        Me.Label6.Location = New System.Drawing.Point(305, 373)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(66, 13)
+        Me.Label6.TabIndex = 74
+        Me.Label6.Text = "Third Doctor"
+        '
+        'tbSDoctor
+        '
+        Me.tbSDoctor.Location = New System.Drawing.Point(308, 350)
+        Me.tbSDoctor.Name = "tbSDoctor"
+        Me.tbSDoctor.ReadOnly = True
+        Me.tbSDoctor.Size = New System.Drawing.Size(204, 20)
+        Me.tbSDoctor.TabIndex = 73
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.ForeColor = System.Drawing.Color.Blue
+        Me.Label5.Location = New System.Drawing.Point(305, 334)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(79, 13)
+        Me.Label5.TabIndex = 72
+        Me.Label5.Text = "Second Doctor"
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.ForeColor = System.Drawing.Color.Blue
+        Me.Label4.Location = New System.Drawing.Point(305, 184)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(90, 13)
+        Me.Label4.TabIndex = 71
+        Me.Label4.Text = "Medication Notes"
+        '
+        'tbDoctor
+        '
+        Me.tbDoctor.Location = New System.Drawing.Point(308, 147)
+        Me.tbDoctor.Name = "tbDoctor"
+        Me.tbDoctor.ReadOnly = True
+        Me.tbDoctor.Size = New System.Drawing.Size(204, 20)
+        Me.tbDoctor.TabIndex = 70
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.ForeColor = System.Drawing.Color.Blue
+        Me.Label3.Location = New System.Drawing.Point(305, 118)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(65, 13)
+        Me.Label3.TabIndex = 69
+        Me.Label3.Text = "Main Doctor"
+        '
+        'tbIllness
+        '
+        Me.tbIllness.Location = New System.Drawing.Point(308, 78)
+        Me.tbIllness.Name = "tbIllness"
+        Me.tbIllness.ReadOnly = True
+        Me.tbIllness.Size = New System.Drawing.Size(204, 20)
+        Me.tbIllness.TabIndex = 68
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.ForeColor = System.Drawing.Color.Blue
+        Me.Label2.Location = New System.Drawing.Point(305, 49)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(36, 13)
+        Me.Label2.TabIndex = 67
+        Me.Label2.Text = "Illness"
+        '
+        'lbName
+        '
+        Me.lbName.FormattingEnabled = True
+        Me.lbName.Location = New System.Drawing.Point(31, 50)
+        Me.lbName.Margin = New System.Windows.Forms.Padding(2)
+        Me.lbName.Name = "lbName"
+        Me.lbName.Size = New System.Drawing.Size(249, 420)
+        Me.lbName.TabIndex = 66
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.ForeColor = System.Drawing.Color.Blue
+        Me.Label1.Location = New System.Drawing.Point(12, 9)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(135, 24)
+        Me.Label1.TabIndex = 65
+        Me.Label1.Text = "Delete Illness"
+        '
+        'btnClose
+        '
+        Me.btnClose.ForeColor = System.Drawing.Color.Blue
+        Me.btnClose.Location = New System.Drawing.Point(436, 445)
+        Me.btnClose.Name = "btnClose"
+        Me.btnClose.Size = New System.Drawing.Size(75, 23)
+        Me.btnClose.TabIndex = 80
+        Me.btnClose.Text = "Close"
+        Me.btnClose.UseVisualStyleBackColor = True
+        '
+        'DI
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(542, 516)
+        Me.Controls.Add(Me.btnClose)
+        Me.Controls.Add(Me.rtbNotes)
+        Me.Controls.Add(Me.lblDate)
+        Me.Controls.Add(Me.Label7)
+        Me.Controls.Add(Me.btnDelete)
+        Me.Controls.Add(Me.tbTDoctor)
+        Me.Controls.Add(Me.Label6)
+        Me.Controls.Add(Me.tbSDoctor)
+        Me.Controls.Add(Me.Label5)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.tbDoctor)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.tbIllness)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.lbName)
+        Me.Controls.Add(Me.Label1)
+        Me.Name = "DI"
+        Me.Text = "Doctor Tracking - Delete Illness"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents rtbNotes As System.Windows.Forms.RichTextBox
+    Friend WithEvents lblDate As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents btnDelete As System.Windows.Forms.Button
+    Friend WithEvents tbTDoctor As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents tbSDoctor As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents tbDoctor As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents tbIllness As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents lbName As System.Windows.Forms.ListBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+End Class

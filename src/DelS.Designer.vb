@@ -1,0 +1,234 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class DelS
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.btnClose = New System.Windows.Forms.Button
+        Me.rtbNotes = New System.Windows.Forms.RichTextBox
+        Me.lblDate = New System.Windows.Forms.Label
+        Me.Label7 = New System.Windows.Forms.Label
+        Me.btnDelete = New System.Windows.Forms.Button
+        Me.tbTDoctor = New System.Windows.Forms.TextBox
+        Me.Label6 = New System.Windows.Forms.Label
+        Me.tbSDoctor = New System.Windows.Forms.TextBox
+        Me.Label5 = New System.Windows.Forms.Label
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.tbDoctor = New System.Windows.Forms.TextBox
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.tbIllness = New System.Windows.Forms.TextBox
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.lbName = New System.Windows.Forms.ListBox
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.SuspendLayout()
+        '
+        'btnClose
+        '
+        Me.btnClose.ForeColor = System.Drawing.Color.Blue
+        Me.btnClose.Location = New System.Drawing.Point(445, 464)
+        Me.btnClose.Name = "btnClose"
+        Me.btnClose.Size = New System.Drawing.Size(75, 23)
+        Me.btnClose.TabIndex = 96
+        Me.btnClose.Text = "Close"
+        Me.btnClose.UseVisualStyleBackColor = True
+        '
+        'rtbNotes
+        '
+        Me.rtbNotes.Location = New System.Drawing.Point(317, 230)
+        Me.rtbNotes.Name = "rtbNotes"
+        Me.rtbNotes.ReadOnly = True
+        Me.rtbNotes.Size = New System.Drawing.Size(204, 110)
+        Me.rtbNotes.TabIndex = 95
+        Me.rtbNotes.Text = ""
+        '
+        'lblDate
+        '
+        Me.lblDate.AutoSize = True
+        Me.lblDate.ForeColor = System.Drawing.Color.Blue
+        Me.lblDate.Location = New System.Drawing.Point(314, 464)
+        Me.lblDate.Name = "lblDate"
+        Me.lblDate.Size = New System.Drawing.Size(30, 13)
+        Me.lblDate.TabIndex = 94
+        Me.lblDate.Text = "Date"
+        '
+        'Label7
+        '
+        Me.Label7.AutoSize = True
+        Me.Label7.ForeColor = System.Drawing.Color.Blue
+        Me.Label7.Location = New System.Drawing.Point(314, 434)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(73, 13)
+        Me.Label7.TabIndex = 93
+        Me.Label7.Text = "Date Deleted:"
+        '
+        'btnDelete
+        '
+        Me.btnDelete.ForeColor = System.Drawing.Color.Blue
+        Me.btnDelete.Location = New System.Drawing.Point(446, 434)
+        Me.btnDelete.Name = "btnDelete"
+        Me.btnDelete.Size = New System.Drawing.Size(75, 23)
+        Me.btnDelete.TabIndex = 92
+        Me.btnDelete.Text = "Delete"
+        Me.btnDelete.UseVisualStyleBackColor = True
+        '
+        'tbTDoctor
+        '
+        Me.tbTDoctor.Location = New System.Drawing.Point(317, 408)
+        Me.tbTDoctor.Name = "tbTDoctor"
+        Me.tbTDoctor.ReadOnly = True
+        Me.tbTDoctor.Size = New System.Drawing.Size(204, 20)
+        Me.tbTDoctor.TabIndex = 91
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.ForeColor = System.Drawing.Color.Blue
+        Me.Label6.Location = New System.Drawing.Point(314, 392)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(66, 13)
+        Me.Label6.TabIndex = 90
+        Me.Label6.Text = "Third Doctor"
+        '
+        'tbSDoctor
+        '
+        Me.tbSDoctor.Location = New System.Drawing.Point(317, 369)
+        Me.tbSDoctor.Name = "tbSDoctor"
+        Me.tbSDoctor.ReadOnly = True
+        Me.tbSDoctor.Size = New System.Drawing.Size(204, 20)
+        Me.tbSDoctor.TabIndex = 89
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.ForeColor = System.Drawing.Color.Blue
+        Me.Label5.Location = New System.Drawing.Point(314, 353)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(79, 13)
+        Me.Label5.TabIndex = 88
+        Me.Label5.Text = "Second Doctor"
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.ForeColor = System.Drawing.Color.Blue
+        Me.Label4.Location = New System.Drawing.Point(314, 203)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(74, 13)
+        Me.Label4.TabIndex = 87
+        Me.Label4.Text = "Surgery Notes"
+        '
+        'tbDoctor
+        '
+        Me.tbDoctor.Location = New System.Drawing.Point(317, 166)
+        Me.tbDoctor.Name = "tbDoctor"
+        Me.tbDoctor.ReadOnly = True
+        Me.tbDoctor.Size = New System.Drawing.Size(204, 20)
+        Me.tbDoctor.TabIndex = 86
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.ForeColor = System.Drawing.Color.Blue
+        Me.Label3.Location = New System.Drawing.Point(314, 137)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(65, 13)
+        Me.Label3.TabIndex = 85
+        Me.Label3.Text = "Main Doctor"
+        '
+        'tbIllness
+        '
+        Me.tbIllness.Location = New System.Drawing.Point(317, 97)
+        Me.tbIllness.Name = "tbIllness"
+        Me.tbIllness.ReadOnly = True
+        Me.tbIllness.Size = New System.Drawing.Size(204, 20)
+        Me.tbIllness.TabIndex = 84
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.ForeColor = System.Drawing.Color.Blue
+        Me.Label2.Location = New System.Drawing.Point(314, 68)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(82, 13)
+        Me.Label2.TabIndex = 83
+        Me.Label2.Text = "Type of Surgery"
+        '
+        'lbName
+        '
+        Me.lbName.FormattingEnabled = True
+        Me.lbName.Location = New System.Drawing.Point(40, 69)
+        Me.lbName.Margin = New System.Windows.Forms.Padding(2)
+        Me.lbName.Name = "lbName"
+        Me.lbName.Size = New System.Drawing.Size(249, 420)
+        Me.lbName.TabIndex = 82
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.ForeColor = System.Drawing.Color.Blue
+        Me.Label1.Location = New System.Drawing.Point(21, 28)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(149, 24)
+        Me.Label1.TabIndex = 81
+        Me.Label1.Text = "Delete Surgery"
+        '
+        'DelS
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(542, 516)
+        Me.Controls.Add(Me.btnClose)
+        Me.Controls.Add(Me.rtbNotes)
+        Me.Controls.Add(Me.lblDate)
+        Me.Controls.Add(Me.Label7)
+        Me.Controls.Add(Me.btnDelete)
+        Me.Controls.Add(Me.tbTDoctor)
+        Me.Controls.Add(Me.Label6)
+        Me.Controls.Add(Me.tbSDoctor)
+        Me.Controls.Add(Me.Label5)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.tbDoctor)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.tbIllness)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.lbName)
+        Me.Controls.Add(Me.Label1)
+        Me.Name = "Form4"
+        Me.Text = "PRIROTRA Technologies"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents rtbNotes As System.Windows.Forms.RichTextBox
+    Friend WithEvents lblDate As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents btnDelete As System.Windows.Forms.Button
+    Friend WithEvents tbTDoctor As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents tbSDoctor As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents tbDoctor As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents tbIllness As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents lbName As System.Windows.Forms.ListBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,144 @@
+Imports System.Data.OleDb
+Imports System.IO
+
+''' <summary>
+''' Edits the active surgeries of the family named in Family.txt, using Doctor.mdb in the working
+''' folder.
+''' </summary>
+Public Class EditS
+
+    'Variables
+    Dim strCS As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=Doctor.mdb"
+    Dim strFamily As String
+
+    Private Sub EI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        tbIllness.Text = ""
+        tbDoctor.Text = ""
+        rtbNotes.Clear()
+        tbSDoctor.Text = ""
+        tbTDoctor.Text = ""
+        lblDate.Text = Today()
+        getstrFamily()
+
+        If strFamily = "none" Then
+            MsgBox("Sorry No Family Member Defined")
+            Main.Focus()
+            Me.Close()
+        Else
+            Dim MyConnection As OleDbConnection, MyCommand As OleDbCommand, MyReader As OleDbDataReader
+            Dim strQuery As String
+
+            MyConnection = New OleDbConnection(strCS)
+            MyConnection.Open()
+            ' Only rows whose Delete column is 'No' are listed; other rows stay in the table.
+            strQuery = "SELECT Surgery FROM Surgery WHERE Family=? AND Delete = 'No'"
+            MyCommand = New OleDbCommand(strQuery, MyConnection)
+            MyCommand.Parameters.AddWithValue("?", strFamily)
+            MyReader = MyCommand.ExecuteReader()
+            While MyReader.Read()
+                lbName.Items.Add(MyReader("Surgery"))
+            End While
+            MyReader.Close()
+            MyConnection.Close()
+        End If
+    End Sub
+
+    Private Sub getstrFamily()
+        Dim strFile As FileStream
+        Dim strR As StreamReader
+
+        strFile = New FileStream("Family.txt", FileMode.Open, FileAccess.Read)
+        strR = New StreamReader(strFile)
+        ' The whole file content becomes the family key, compared exactly with "none" and used in
+        ' every query.
+        strFamily = strR.ReadToEnd
+
+        strR.Close()
+    End Sub
+
+    Private Sub lbName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbName.SelectedIndexChanged
+
+        Dim MyConnection As OleDbConnection, MyCommand As OleDbCommand, MyReader As OleDbDataReader
+        Dim strQuery As String
+
+        MyConnection = New OleDbConnection(strCS)
+        MyConnection.Open()
+        strQuery = "SELECT * FROM Surgery WHERE Family=? AND Delete='No'"
+        MyCommand = New OleDbCommand(strQuery, MyConnection)
+        MyCommand.Parameters.AddWithValue("?", strFamily)
+        MyReader = MyCommand.ExecuteReader()
+        While MyReader.Read()
+            ' Rows are matched by surgery name within the family; the first match fills the fields
+            ' and ends the loop.
+            If CStr(MyReader("Surgery")) = lbName.SelectedItem.ToString() Then
+                tbIllness.Text = MyReader("Surgery")
+                tbDoctor.Text = MyReader("Doctor")
+                rtbNotes.Clear()
+                rtbNotes.Text = MyReader("Notes")
+                tbSDoctor.Text = MyReader("SecondDoctor")
+                tbTDoctor.Text = MyReader("ThirdDoctor")
+                lblDate.Text = Today()
+                Exit While
+            End If
+        End While
+
+        MyReader.Close()
+        MyConnection.Close()
+    End Sub
+
+    Private Sub btnSubmit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSubmit.Click
+        Dim NumberEqual As Integer
+        Dim MyConnection As OleDbConnection, MyCommand As OleDbCommand
+        Dim MyNumber As Integer
+        Dim strQuery As String
+
+        MyConnection = New OleDbConnection(strCS)
+        MyConnection.Open()
+
+        Dim counter As Integer = 0
+        For index As Integer = counter To lbName.Items.Count - 1 Step 1
+            If CStr(lbName.Items(index)) = tbIllness.Text Then
+                NumberEqual = NumberEqual + 1
+            End If
+        Next
+
+        ' Saving goes ahead only when exactly one listed surgery equals the typed name; zero or
+        ' several matches refuse it. The WHERE below finds the row by that same typed name.
+        If NumberEqual <> 1 Then
+            MsgBox("Not editing, just one unique name allowed")
+            MyConnection.Close()
+            Exit Sub
+        End If
+
+        ' The OleDb provider binds parameters by position, not by name, so the nine AddWithValue
+        ' calls below must keep the order of the question marks: seven SET values, then Family and
+        ' Surgery for the WHERE.
+        strQuery = "UPDATE [Surgery] SET [Family] = ?, [Surgery] = ?, [Doctor] = ?, [Notes] = ?, [SecondDoctor] = ?, [ThirdDoctor] = ?, [Date] = ? WHERE Family = ? AND Surgery = ? AND Delete = 'No'"
+        MyCommand = New OleDbCommand(strQuery, MyConnection)
+        MyCommand.Parameters.AddWithValue("?", strFamily)
+        MyCommand.Parameters.AddWithValue("?", tbIllness.Text)
+        MyCommand.Parameters.AddWithValue("?", tbDoctor.Text)
+        MyCommand.Parameters.AddWithValue("?", rtbNotes.Text)
+        MyCommand.Parameters.AddWithValue("?", tbSDoctor.Text)
+        MyCommand.Parameters.AddWithValue("?", tbTDoctor.Text)
+        ' Stored as text in the current culture's short date format.
+        MyCommand.Parameters.AddWithValue("?", CStr(Today()))
+        MyCommand.Parameters.AddWithValue("?", strFamily)
+        MyCommand.Parameters.AddWithValue("?", tbIllness.Text)
+        MyNumber = MyCommand.ExecuteNonQuery()
+
+        tbIllness.Text = ""
+        tbDoctor.Text = ""
+        rtbNotes.Clear()
+        tbSDoctor.Text = ""
+        tbTDoctor.Text = ""
+        lblDate.Text = Today()
+
+        MyConnection.Close()
+    End Sub
+
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        Main.Focus()
+        Me.Close()
+    End Sub
+End Class

@@ -1,0 +1,182 @@
+Imports System.Data.OleDb
+Imports System.IO
+Imports System.Drawing.Printing
+Public Class SurH
+
+    Dim strCS As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=Doctor.mdb"
+    Dim strFamily, strDocument As String
+    Dim strTab As String = "               "
+    Dim pd As PrintDocument
+    Dim pf As Font
+    Dim file As TextReader
+    Dim pages As Integer = 0
+
+    Private Sub IH_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        rtbNotes.Clear()
+        getstrFamily()
+        makemultidocument()
+        rtbNotes.Text = strDocument
+    End Sub
+
+    Private Sub getstrFamily()
+        Dim fs As New FileStream("Family.txt", FileMode.Open, FileAccess.Read)
+        Dim sr As New StreamReader(fs)
+        strFamily = sr.ReadToEnd
+        sr.Close()
+    End Sub
+
+    Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
+
+        ' pageprint reads the text back one line at a time, and the open reader keeps its place
+        ' from one page to the next.
+        Dim fs As New FileStream("Print.txt", FileMode.Create, FileAccess.Write)
+        Dim sr As New StreamWriter(fs)
+        sr.Write(strDocument)
+        sr.Close()
+
+        Try
+            file = New StreamReader("Print.txt")
+
+            Try
+                pd = New PrintDocument
+                pd.DocumentName = DateTime.Now.Millisecond.ToString
+
+                AddHandler pd.BeginPrint, AddressOf beginprint
+                AddHandler pd.PrintPage, AddressOf pageprint
+                AddHandler pd.EndPrint, AddressOf endprint
+
+                pd.Print()
+
+            Finally
+                file.Close()
+
+                If Not pd Is Nothing Then
+                    pd.Dispose()
+                End If
+
+                If Not pf Is Nothing Then
+                    pf.Dispose()
+                End If
+
+            End Try
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
+
+        Me.Focus()
+
+    End Sub
+
+    Private Sub pageprint(ByVal sender As Object, ByVal e As PrintPageEventArgs)
+
+        Dim count As Single = 0
+        Dim yPos As Single = 0
+        Dim x As Integer = 0
+        Dim leftMargin As Single = e.MarginBounds.Left
+        Dim topMargin As Single = e.MarginBounds.Top
+        Dim line As String = String.Empty
+
+        ' pages is never reset, so only the second page printed since the form loaded turns
+        ' landscape.
+        pages = pages + 1
+        If pages = 2 Then
+            Try
+                e.PageSettings.Landscape = True
+            Catch ex As Exception
+                e.PageSettings.Landscape = False
+            End Try
+        Else
+            e.PageSettings.Landscape = False
+        End If
+
+        'Calculate the number of lines per page
+        count = e.MarginBounds.Height / pf.GetHeight(e.Graphics)
+
+        'Read each line of the file
+        While x < count
+            line = file.ReadLine()
+
+            If line Is Nothing Then
+                Exit While
+            End If
+
+            ' Each line sits one font height below the last; a margin height of 900 with a font
+            ' height of 18 fits 50 lines.
+            yPos = topMargin + (x * pf.GetHeight(e.Graphics))
+
+            'Draw the string
+            e.Graphics.DrawString(line, pf, Brushes.Black, leftMargin, yPos, New StringFormat)
+            x = x + 1
+        End While
+
+        ' line is Nothing only at end of file, so a page ending on the last line asks for one
+        ' more, empty page.
+        If Not line Is Nothing Then
+            e.HasMorePages = True
+        Else
+            e.HasMorePages = False
+        End If
+    End Sub
+
+    Private Sub endprint(ByVal sender As Object, ByVal e As Printing.PrintEventArgs)
+        pf.Dispose()
+    End Sub
+
+    Private Sub beginprint(ByVal sender As Object, ByVal e As Printing.PrintEventArgs)
+        Dim ps As PageSettings = pd.DefaultPageSettings
+        pf = New Font("Times New Roman", 10)
+    End Sub
+
+    Private Sub makemultidocument()
+
+        strDocument = ""
+        strDocument = strFamily & "Surgery List  " & Today() & vbCrLf & vbCrLf
+
+        Dim Connection As New OleDbConnection(strCS)
+        Connection.Open()
+        Dim Command As New OleDbCommand("SELECT * FROM Surgery WHERE Family=?", Connection)
+        ' OleDb matches ? markers by position, so the parameter name is ignored and the order of
+        ' Add calls must follow the query.
+        Command.Parameters.AddWithValue("@Family", strFamily)
+        Dim Reader As OleDbDataReader = Command.ExecuteReader()
+        Dim i As Integer
+        Do While Reader.Read = True
+            i = 0
+            ' Runs 51 times, giving a separator of 51 dashes.
+            Do
+                strDocument = strDocument & "-"
+                i = i + 1
+            Loop Until i > 50
+            strDocument = strDocument & vbCrLf
+            ' CStr throws on a DBNull field, so every column listed here needs a value in each
+            ' matching row.
+            strDocument = strDocument & CStr(Reader("Surgery")) & vbCrLf
+            strDocument = strDocument & CStr(Reader("Doctor")) & vbCrLf
+            strDocument = strDocument & CStr(Reader("Notes")) & vbCrLf
+            strDocument = strDocument & CStr(Reader("SecondDoctor")) & vbCrLf
+            strDocument = strDocument & CStr(Reader("ThirdDoctor")) & vbCrLf
+            strDocument = strDocument & CStr(Reader("Date")) & vbCrLf
+            ' Deleted rows are still listed; only the exact text "Yes" adds the note.
+            If CStr(Reader("Delete")) = "Yes" Then
+                strDocument = strDocument & "Surgery Deleted and was originally added on " & CStr(Reader("AddDate")) & vbCrLf
+            End If
+        Loop
+
+        Reader.Close()
+        Connection.Close()
+
+        i = 0
+        Do
+            strDocument = strDocument & "-"
+            i = i + 1
+        Loop Until i > 50
+        strDocument = strDocument & vbCrLf & vbCrLf
+
+    End Sub
+
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        Main.Focus()
+        Me.Close()
+    End Sub
+End Class
