@@ -57,11 +57,9 @@ Public Class DD
 
     Private Sub lbName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbName.SelectedIndexChanged
 
-        If lbName.Items.Count = 0 Then
+        If lbName.SelectedIndex < 0 Then
             Exit Sub
         End If
-
-        lbName.SelectedIndex = lbName.Items.Count - 1
 
         Dim objcom1 As OleDbCommand
         Dim objcn As New OleDbConnection(strCS)

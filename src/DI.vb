@@ -51,17 +51,13 @@ Public Class DI
     End Sub
 
     Private Sub lbName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbName.SelectedIndexChanged
-        'If there are no names, exit the subroutine.  DB connection, 
+        'If no name is picked, exit the subroutine.  DB connection, 
         ' queries, etc. are all handled toward the bottom of the 
         ' selected index function.
-        If lbName.Items.Count = 0 Then
+        If lbName.SelectedIndex < 0 Then
             Exit Sub
         End If
 
-        'Autoselect last listbox item. This is done by setting the SelectedIndex property 
-        ' of the listbox to the number of items in the list minus 1.  The first item in the 
-        ' list is 0, the second 1, etc.
-        lbName.SelectedIndex = lbName.Items.Count - 1   'Autoselect last listbox item.
 
         'Declare and Connect to Database
         Dim conn As New OleDbConnection(strCS)

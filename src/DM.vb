@@ -53,11 +53,10 @@ Public Class DM
     End Sub
 
     Private Sub lbName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbName.SelectedIndexChanged
-        If lbName.Items.Count = 0 Then
+        If lbName.SelectedIndex < 0 Then
             Exit Sub
         End If
 
-        lbName.SelectedIndex = (lbName.Items.Count - 1)
         Dim cmd As OleDb.OleDbCommand
         Dim conn As New OleDb.OleDbConnection(strCS)
         conn.Open()

@@ -58,9 +58,8 @@ Public Class DelS
     End Sub
 
     Private Sub lbName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbName.SelectedIndexChanged
-        If lbName.Items.Count = 0 Then
+        If lbName.SelectedIndex < 0 Then
         Else
-            lbName.SelectedIndex = lbName.Items.Count - 1
             Dim cmd As OleDbCommand
             Dim cn As OleDbConnection = New OleDbConnection(strCS)
             cn.Open()

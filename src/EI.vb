@@ -78,7 +78,7 @@ Public Class EI
             If CStr(lbName.Items.Item(i)) = tbIllness.Text Then icount += 1
         Next
         If icount <> 1 Then
-            MsgBox("Not editing, just one of the same medication allowed")
+            MsgBox("Not editing, just one of the same illness allowed")
             Exit Sub
         End If
         Dim strSave As String

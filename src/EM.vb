@@ -104,7 +104,7 @@ Public Class EM
             cmd.Parameters.AddWithValue("@Notes", rtbNotes.Text)
             cmd.Parameters.AddWithValue("@Doctor", tbDoctor.Text)
             cmd.Parameters.AddWithValue("@Pharmacy", tbPharmacy.Text)
-            cmd.Parameters.AddWithValue("@Date", lblDate.Text)
+            cmd.Parameters.AddWithValue("@Date", CStr(Today))
             cmd.Parameters.AddWithValue("@WhereFamily", strFamily)
             ' The WHERE uses the edited name, so the row is found only if the name was left
             ' unchanged.

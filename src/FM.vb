@@ -22,7 +22,7 @@ Public Class FM
 
       Cnt = New OleDbConnection(strCS)
       Cnt.Open()
-      Cmd = New OleDbCommand("SELECT Name FROM Family", Cnt)
+      Cmd = New OleDbCommand("SELECT * FROM Family", Cnt)
       Rdr = Cmd.ExecuteReader
 
       Do While Rdr.Read
@@ -116,7 +116,6 @@ Public Class FM
             Cmd.Parameters.AddWithValue("?", tbInsPhone.Text)
             Cmd.Parameters.AddWithValue("?", tbName.Text)
             rowsaffected = Cmd.ExecuteNonQuery
-            lbName.Items.Add(tbName.Text)
             tbName.Text = ""
             tbAdd.Text = ""
             tbWork.Text = ""
@@ -156,7 +155,6 @@ Public Class FM
   
    Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
 
-      lbName.Items.Add(tbName.Text)
       tbName.Text = ""
       tbAdd.Text = ""
       tbWork.Text = ""

@@ -107,7 +107,7 @@ Public Class LN
     Private Sub makesingledocument()
 
         strDocument = ""
-        strDocument = strFamily & "Doctor Lists  " & Today & vbCrLf & vbCrLf
+        strDocument = strFamily & "Notes List  " & Today & vbCrLf & vbCrLf
 
         Dim intCounter As Integer = 0
         While (intCounter < 40)
@@ -144,7 +144,7 @@ Public Class LN
     Private Sub makemultidocument()
 
         strDocument = ""
-        strDocument = strFamily & "Doctor Lists  " & Today & vbCrLf & vbCrLf
+        strDocument = strFamily & "Notes List  " & Today & vbCrLf & vbCrLf
 
         Dim con As New OleDbConnection(strCS)
         con.Open()
@@ -201,7 +201,7 @@ Public Class LN
     Private Sub makehistorydocument()
 
         strDocument = ""
-        strDocument = strFamily & "Doctor Lists  " & Today & vbCrLf & vbCrLf
+        strDocument = strFamily & "Notes List  " & Today & vbCrLf & vbCrLf
 
         Dim con As New OleDbConnection(strCS)
         con.Open()

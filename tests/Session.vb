@@ -80,6 +80,30 @@ Friend Class Session
         WaitFor(Function() Application.OpenForms.Cast(Of Form).Any(Function(f) TypeOf f Is EULA AndAlso Not f.IsDisposed))
     End Sub
 
+    ''' <summary>Clicks a button of an open form and returns the form it opened.</summary>
+    Public Shared Function Open(ByVal button As Button) As Form
+        Dim before = Application.OpenForms.Cast(Of Form).ToList()
+        button.PerformClick()
+        Return Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) Not before.Contains(f) AndAlso Not f.IsDisposed)
+    End Function
+
+    ''' <summary>The control of that name on a form.</summary>
+    Public Shared Function Box(ByVal form As Form, ByVal name As String) As Control
+        Return form.Controls.Find(name, True).Single()
+    End Function
+
+    ''' <summary>Adds the members through Family Member and uses the first.</summary>
+    Public Sub UseMember(ByVal ParamArray names As String())
+        Dim fm As FM = Open(MyProject.Forms.Main.btnFM)
+        For Each name As String In names
+            fm.tbName.Text = name
+            fm.btnAdd.PerformClick()
+        Next
+        fm.lbName.SelectedItem = names(0)
+        fm.btnUse.PerformClick()
+        fm.btnClose.PerformClick()
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         closer.Stop()
         For Each form As Form In Application.OpenForms.Cast(Of Form).ToList()
