@@ -51,9 +51,9 @@ Friend Class Session
         Next
     End Sub
 
-    ''' <summary>Lets the forms' events run until the condition holds or five seconds pass.</summary>
-    Public Shared Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
-        Dim until As Date = Now.AddSeconds(5)
+    ''' <summary>Lets the forms' events run until the condition holds or the seconds pass.</summary>
+    Public Shared Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 5) As Boolean
+        Dim until As Date = Now.AddSeconds(seconds)
         Do Until condition() OrElse Now > until
             Application.DoEvents()
             Threading.Thread.Sleep(5)

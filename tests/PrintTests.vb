@@ -1,0 +1,93 @@
+Imports Doctor.My
+
+Public Class PrintTests
+    Private Shared ReadOnly pdfFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+
+    ''' <summary>Uses Ann and adds two of her records through the section's Add screen.</summary>
+    Private Shared Sub AddTwo(ByVal s As Session, ByVal add As String, ByVal keyBox As String, ByVal otherBox As String)
+        s.StartToMain()
+        s.UseMember("Ann")
+        Dim form As Form = Session.Open(Session.Box(MyProject.Forms.Main, add))
+        For Each record As String() In {New String() {"Alpha", "A-one"}, New String() {"Beta", "B-two"}}
+            Session.Box(form, keyBox).Text = record(0)
+            Session.Box(form, otherBox).Text = record(1)
+            DirectCast(Session.Box(form, "btnSubmit"), Button).PerformClick()
+        Next
+        form.Close()
+    End Sub
+
+    ''' <summary>Clicks the print button and returns the text of the PDF the printer made of it.</summary>
+    Private Shared Function Printed(ByVal button As Control) As String
+        Dim before As String() = If(Directory.Exists(pdfFolder), Directory.GetFiles(pdfFolder), New String() {})
+        DirectCast(button, Button).PerformClick()
+        Dim pdf As String = Nothing
+        Session.WaitFor(Function()
+                            pdf = If(Directory.Exists(pdfFolder), Directory.GetFiles(pdfFolder).Except(before).FirstOrDefault(), Nothing)
+                            Return pdf IsNot Nothing AndAlso File.ReadAllText(pdf).TrimEnd().EndsWith("%%EOF")
+                        End Function, 30)
+        Assert.NotNull(pdf)
+        Dim pdftotext As Process = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim text As String = pdftotext.StandardOutput.ReadToEnd()
+        pdftotext.WaitForExit()
+        Return text
+    End Function
+
+    <Theory>
+    <InlineData("btnAD", "btnLD", "tbName", "tbPhone", "Doctor Lists")>
+    <InlineData("btnAM", "btnLM", "tbMed", "tbDosage", "Medication Lists")>
+    <InlineData("btnAI", "btnLI", "tbIllness", "tbDoctor", "Illness List")>
+    <InlineData("Button4", "Button2", "tbIllness", "tbDoctor", "Surgery List")>
+    <InlineData("btnAN", "btnLN", "tbTitle", "rtbNotes", "Notes List")>
+    Public Sub ListScreenPrintsPickedRecordAndAll(add As String, list As String, keyBox As String, otherBox As String, heading As String)
+        Using s As New Session()
+            AddTwo(s, add, keyBox, otherBox)
+            Dim messages As Integer = s.Messages.Count
+            Dim form As Form = Session.Open(Session.Box(MyProject.Forms.Main, list))
+            Dim header As String = File.ReadAllText("Family.txt") & heading & "  " & CStr(Date.Today) & vbCrLf & vbCrLf
+
+            DirectCast(Session.Box(form, "btnPrint"), Button).PerformClick()
+            Assert.False(File.Exists("Print.txt"))
+
+            DirectCast(Session.Box(form, "lbName"), ListBox).SelectedItem = "Alpha"
+            Dim pdf As String = Printed(Session.Box(form, "btnPrint"))
+            Dim text As String = File.ReadAllText("Print.txt")
+            Assert.StartsWith(header & New String("-"c, 40) & vbCrLf & "Alpha" & vbCrLf, text)
+            Assert.Contains("A-one" & vbCrLf, text)
+            Assert.DoesNotContain("Beta", text)
+            Assert.Contains(heading, pdf)
+            Assert.Contains("A-one", pdf)
+
+            pdf = Printed(Session.Box(form, "btnPrintAll"))
+            text = File.ReadAllText("Print.txt")
+            Assert.StartsWith(header & New String("-"c, 51) & vbCrLf, text)
+            Assert.Contains(vbCrLf & "Beta" & vbCrLf, text)
+            Assert.Contains("A-one", text)
+            Assert.Contains("B-two", text)
+            Assert.Contains("A-one", pdf)
+            Assert.Contains("B-two", pdf)
+            Assert.Equal(messages, s.Messages.Count)
+        End Using
+    End Sub
+
+    <Theory>
+    <InlineData("btnAD", "btnDH", "tbName", "tbPhone", "Doctors List")>
+    <InlineData("btnAM", "btnMH", "tbMed", "tbDosage", "Medication List")>
+    <InlineData("btnAI", "btnIH", "tbIllness", "tbDoctor", "Illness List")>
+    <InlineData("Button4", "Button5", "tbIllness", "tbDoctor", "Surgery List")>
+    Public Sub HistoryScreenPrintsTheHistoryShown(add As String, history As String, keyBox As String, otherBox As String, heading As String)
+        Using s As New Session()
+            AddTwo(s, add, keyBox, otherBox)
+            Dim messages As Integer = s.Messages.Count
+            Dim form As Form = Session.Open(Session.Box(MyProject.Forms.Main, history))
+            Dim pdf As String = Printed(Session.Box(form, "btnPrint"))
+            Dim text As String = File.ReadAllText("Print.txt")
+            Assert.StartsWith(File.ReadAllText("Family.txt") & heading & "  " & CStr(Date.Today), text)
+            Assert.Equal(Session.Box(form, "rtbNotes").Text.Replace(vbCr, ""), text.Replace(vbCr, ""))
+            Assert.Contains(New String("-"c, 51), text)
+            Assert.Contains("B-two", text)
+            Assert.Contains("A-one", pdf)
+            Assert.Contains("B-two", pdf)
+            Assert.Equal(messages, s.Messages.Count)
+        End Using
+    End Sub
+End Class
