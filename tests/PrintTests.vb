@@ -90,4 +90,27 @@ Public Class PrintTests
             Assert.Equal(messages, s.Messages.Count)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ListNotesPrintsHistoryWithDeletedNotes()
+        Using s As New Session()
+            AddTwo(s, "btnAN", "tbTitle", "rtbNotes")
+            Dim form As Form = Session.Open(Session.Box(MyProject.Forms.Main, "btnDN"))
+            DirectCast(Session.Box(form, "lbName"), ListBox).SelectedItem = "Alpha"
+            DirectCast(Session.Box(form, "btnDelete"), Button).PerformClick()
+            form.Close()
+            Dim messages As Integer = s.Messages.Count
+            form = Session.Open(Session.Box(MyProject.Forms.Main, "btnLN"))
+            Dim pdf As String = Printed(Session.Box(form, "btnPrintHistory"))
+            Dim text As String = File.ReadAllText("Print.txt")
+            Assert.StartsWith(File.ReadAllText("Family.txt") & "Notes List  " & CStr(Date.Today) & vbCrLf, text)
+            Dim deleted As String = "Note Deleted and was originally added on " & CStr(Date.Today) & vbCrLf
+            Assert.Contains(vbCrLf & "Alpha" & vbCrLf & "A-one" & vbCrLf & CStr(Date.Today) & vbCrLf & deleted, text)
+            Assert.Contains(vbCrLf & "Beta" & vbCrLf & "B-two" & vbCrLf, text)
+            Assert.Single(text.Split({deleted}, StringSplitOptions.None).Skip(1))
+            Assert.Contains("Alpha", pdf)
+            Assert.Contains("Beta", pdf)
+            Assert.Equal(messages, s.Messages.Count)
+        End Using
+    End Sub
 End Class
