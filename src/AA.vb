@@ -49,20 +49,19 @@ Public Class AA
         objCon = New OleDbConnection(strCS)
         objCon.Open()
         Dim objDataReader As OleDbDataReader
-        objCom = New OleDbCommand("SELECT * FROM Appointments WHERE ID= ? AND Family=? AND Delete='No'", objCon)
-        ' The list index is sent as the ID, and the row is also matched on the selected date text.
+        objCom = New OleDbCommand("SELECT * FROM Appointments WHERE Family=? AND Delete='No'", objCon)
+        ' The row is matched on the selected date text, and the first match fills the fields.
         ' If nothing matches, the fields keep their previous values.
-        objCom.Parameters.AddWithValue("?", CStr(lbName.SelectedIndex))
         objCom.Parameters.AddWithValue("?", strFamily)
         objDataReader = objCom.ExecuteReader
         While objDataReader.Read
             If CStr(objDataReader("Date")) = lbName.SelectedItem.ToString Then
-                tbDoctor.Text = objDataReader("Doctor")
-                tbAdd.Text = objDataReader("Address")
+                tbDoctor.Text = objDataReader("Doctor").ToString
+                tbAdd.Text = objDataReader("Address").ToString
                 tbDate.Text = objDataReader("Date")
-                tbTime.Text = objDataReader("Time")
-                tbPhone.Text = objDataReader("Phone")
-                tbReason.Text = objDataReader("Reason")
+                tbTime.Text = objDataReader("Time").ToString
+                tbPhone.Text = objDataReader("Phone").ToString
+                tbReason.Text = objDataReader("Reason").ToString
                 lblDate.Text = Today
                 Exit While
             End If

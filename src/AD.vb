@@ -89,10 +89,10 @@ Public Class AD
         While dr.Read
             If dr.Item("Name") = Me.lbName.SelectedItem.ToString Then
                 tbName.Text = dr.Item("Name")
-                tbAdd1.Text = dr.Item("Address1")
-                tbAdd2.Text = dr.Item("Address2")
-                tbPhone.Text = dr.Item("Phone")
-                tbType.Text = dr.Item("Type")
+                tbAdd1.Text = dr.Item("Address1").ToString
+                tbAdd2.Text = dr.Item("Address2").ToString
+                tbPhone.Text = dr.Item("Phone").ToString
+                tbType.Text = dr.Item("Type").ToString
                 lblDate.Text = Today()
                 Exit While
             End If
@@ -118,6 +118,7 @@ Public Class AD
             'check if new name alredy exists
             If lbName.Items(added) = tbName.Text Then
                 MsgBox("Doctor already exists. Change the name or edit the information")
+                cnn.Close()
                 Exit Sub
             End If
         Next

@@ -72,8 +72,7 @@ Public Class AH
         topMargin = e.MarginBounds.Top
         printLine = String.Empty
 
-        ' pages is never reset, so it counts pages across every print job since the form was
-        ' created; only the second page overall gets landscape.
+        ' beginprint resets pages for each job, so only the job's second page gets landscape.
         pages += 1
         If pages = 2 Then
             Try
@@ -85,9 +84,8 @@ Public Class AH
             e.PageSettings.Landscape = False
         End If
 
-        ' Lines per page: the margin height divided by one line's height, e.g. 900 / 15.3 gives
-        ' about 58, so the loop prints at most 59 lines.
-        printAreaHeight = e.MarginBounds.Height / pf.GetHeight(e.Graphics)
+        ' Lines per page: the whole lines in the margin height, e.g. 900 / 15.3 gives 58.
+        printAreaHeight = Int(e.MarginBounds.Height / pf.GetHeight(e.Graphics))
         While index < printAreaHeight
             printLine = file.ReadLine
             If printLine Is Nothing Then Exit While
@@ -95,9 +93,8 @@ Public Class AH
             e.Graphics.DrawString(printLine, pf, Brushes.Black, printAreaWidth, yPos, New StringFormat())
             index += 1
         End While
-        ' A non-null last line means the page filled before the file ran out, so another page is
-        ' requested.
-        If Not printLine Is Nothing Then
+        ' Another page is requested only while the file still holds a line.
+        If file.Peek() <> -1 Then
             e.HasMorePages = True
         Else
             e.HasMorePages = False
@@ -112,6 +109,7 @@ Public Class AH
         Dim ps As Drawing.Printing.PageSettings = pd.DefaultPageSettings
         'Setup the font used to print
 
+        pages = 0
         pf = New Font("Times New Roman", 10)
     End Sub
 
@@ -136,16 +134,16 @@ Public Class AH
                 strDocument += "-"
             Next
             strDocument += vbNewLine
-            ' CStr throws on a DBNull field, so an empty column stops the load.
-            strDocument += CStr(_recordList("Doctor")) & vbNewLine
-            strDocument += CStr(_recordList("Address")) & vbNewLine
-            strDocument += CStr(_recordList("Date")) & vbNewLine
-            strDocument += CStr(_recordList("Time")) & vbNewLine
-            strDocument += CStr(_recordList("Phone")) & vbNewLine
-            strDocument += CStr(_recordList("Reason")) & vbNewLine
-            strDocument += CStr(_recordList("DateAdded")) & vbNewLine
-            If CStr(_recordList("Delete")) = "Yes" Then
-                strDocument += "Appointment Deleted and was originally added on " & CStr(_recordList("AddDate")) & vbNewLine
+            ' An empty (DBNull) column gives an empty line.
+            strDocument += _recordList("Doctor").ToString & vbNewLine
+            strDocument += _recordList("Address").ToString & vbNewLine
+            strDocument += _recordList("Date").ToString & vbNewLine
+            strDocument += _recordList("Time").ToString & vbNewLine
+            strDocument += _recordList("Phone").ToString & vbNewLine
+            strDocument += _recordList("Reason").ToString & vbNewLine
+            strDocument += _recordList("DateAdded").ToString & vbNewLine
+            If _recordList("Delete").ToString = "Yes" Then
+                strDocument += "Appointment Deleted and was originally added on " & _recordList("AddDate").ToString & vbNewLine
             End If
         End While
         _recordList.Close()

@@ -50,11 +50,11 @@ Public Class AI
             ' Rows are filtered by name here, and the first matching row fills the fields.
             If CStr(dr("Illness")) = lbName.SelectedItem.ToString() Then
                 tbIllness.Text = dr("Illness")
-                tbDoctor.Text = dr("Doctor")
+                tbDoctor.Text = dr("Doctor").ToString
                 rtbNotes.Clear()
-                rtbNotes.Text = dr("Notes")
-                tbSDoctor.Text = dr("SecondDoctor")
-                tbTDoctor.Text = dr("ThirdDoctor")
+                rtbNotes.Text = dr("Notes").ToString
+                tbSDoctor.Text = dr("SecondDoctor").ToString
+                tbTDoctor.Text = dr("ThirdDoctor").ToString
                 lblDate.Text = Today
                 Exit While
             End If
@@ -73,6 +73,7 @@ Public Class AI
         For x As Integer = iCount To lbName.Items.Count - 1
             If CStr(lbName.Items(x)) = tbIllness.Text Then
                 MsgBox("Illness already exists. Change the name or edit the information")
+                db.Close()
                 Exit Sub
             End If
         Next

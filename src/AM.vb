@@ -100,12 +100,12 @@ Public Class AM
             ' selected item fills the fields.
             If CStr(dr3("Medication")) = lbName.SelectedItem.ToString() Then
                 tbMed.Text = dr3("Medication")
-                tbDosage.Text = dr3("Dosage")
+                tbDosage.Text = dr3("Dosage").ToString
                 rtbNotes.Clear()
-                rtbNotes.Text = dr3("Notes")
-                tbDoctor.Text = dr3("Doctor")
-                tbPharmacy.Text = dr3("Pharmacy")
-                lblDate.Text = dr3("Date")
+                rtbNotes.Text = dr3("Notes").ToString
+                tbDoctor.Text = dr3("Doctor").ToString
+                tbPharmacy.Text = dr3("Pharmacy").ToString
+                lblDate.Text = dr3("Date").ToString
                 Exit Do
             End If
         Loop

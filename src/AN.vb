@@ -56,7 +56,7 @@ Public Class AN
             If CStr(drADO("Title")) = LBName.SelectedItem.ToString Then
                 tbTitle.Text = drADO("Title")
                 rtbNotes.Clear()
-                rtbNotes.Text = drADO("Notes")
+                rtbNotes.Text = drADO("Notes").ToString
                 lblDate.Text = Today
                 Exit Do
             End If
@@ -79,6 +79,7 @@ Public Class AN
         For index = 0 To LBName.Items.Count - 1
             If CStr(LBName.Items(index)) = tbTitle.Text Then
                 MsgBox("Note already exists. Change the title")
+                cnADO.Close()
                 Exit Sub
             End If
         Next

@@ -56,11 +56,11 @@ Public Class AddS
             ' unique per family.
             If CStr(MyReader("Surgery")) = lbName.SelectedItem.ToString Then
                 tbIllness.Text = MyReader("Surgery")
-                tbDoctor.Text = MyReader("Doctor")
+                tbDoctor.Text = MyReader("Doctor").ToString
                 rtbNotes.Clear()
-                rtbNotes.Text = MyReader("Notes")
-                tbSDoctor.Text = MyReader("SecondDoctor")
-                tbTDoctor.Text = MyReader("ThirdDoctor")
+                rtbNotes.Text = MyReader("Notes").ToString
+                tbSDoctor.Text = MyReader("SecondDoctor").ToString
+                tbTDoctor.Text = MyReader("ThirdDoctor").ToString
                 ' The date label shows today, not the stored date.
                 lblDate.Text = Today
                 Exit Do

@@ -81,11 +81,11 @@ Public Class DD
             If CStr(objdatareader("Name")) = strName Then
 
                 tbName.Text = objdatareader("Name")
-                tbAdd1.Text = objdatareader("Address1")
-                tbAdd2.Text = objdatareader("Address2")
-                tbPhone.Text = objdatareader("Phone")
-                tbType.Text = objdatareader("Type")
-                lblDate.Text = objdatareader("Date")
+                tbAdd1.Text = objdatareader("Address1").ToString
+                tbAdd2.Text = objdatareader("Address2").ToString
+                tbPhone.Text = objdatareader("Phone").ToString
+                tbType.Text = objdatareader("Type").ToString
+                lblDate.Text = objdatareader("Date").ToString
 
                 Exit While
 

@@ -86,7 +86,7 @@ Public Class DH
         Dim topMargin As Single = e.MarginBounds.Top
         Dim line As String = String.Empty
 
-        ' pages is never reset, so the count runs on across every print from this form.
+        ' beginprint resets pages, so the count starts again with every print from this form.
         pages = pages + 1
 
         If pages = 2 Then
@@ -107,8 +107,8 @@ Public Class DH
 
         End If
 
-        ' Example: a 900-unit margin height with a 15-unit line height gives 60 lines per page.
-        linesPerPage = e.MarginBounds.Height / pf.GetHeight(e.Graphics)
+        ' Whole lines only: a 900-unit margin height with a 16-unit line height gives 56 lines.
+        linesPerPage = Int(e.MarginBounds.Height / pf.GetHeight(e.Graphics))
 
         While lineCount < linesPerPage
 
@@ -122,8 +122,8 @@ Public Class DH
 
         End While
 
-        ' A non-Nothing last line means the page filled before the text ran out.
-        If Not line Is Nothing Then
+        ' Another page follows only while text remains.
+        If file.Peek() <> -1 Then
             e.HasMorePages = True
         Else
             e.HasMorePages = False
@@ -141,6 +141,7 @@ Public Class DH
 
         Dim da As System.Drawing.Printing.PageSettings = pd.DefaultPageSettings
         ' BeginPrint runs before any PrintPage, so pageprint can rely on pf being set.
+        pages = 0
         pf = New System.Drawing.Font("Times New Roman", 10)
 
     End Sub
@@ -171,22 +172,22 @@ Public Class DH
 
             strDocument = strDocument & vbCrLf
 
-            strDocument = strDocument & CStr(reader("Name")) & vbCrLf
+            strDocument = strDocument & reader("Name").ToString & vbCrLf
 
-            strDocument = strDocument & CStr(reader("Address1")) & vbCrLf
+            strDocument = strDocument & reader("Address1").ToString & vbCrLf
 
-            strDocument = strDocument & CStr(reader("Address2")) & vbCrLf
+            strDocument = strDocument & reader("Address2").ToString & vbCrLf
 
-            strDocument = strDocument & CStr(reader("Phone")) & vbCrLf
+            strDocument = strDocument & reader("Phone").ToString & vbCrLf
 
-            strDocument = strDocument & CStr(reader("Type")) & vbCrLf
+            strDocument = strDocument & reader("Type").ToString & vbCrLf
 
-            strDocument = strDocument & CStr(reader("Date")) & vbCrLf
+            strDocument = strDocument & reader("Date").ToString & vbCrLf
 
-            ' CStr throws on a DBNull field, so every field read here must hold a value.
-            If CStr(reader("Delete")) = "Yes" Then
+            ' An empty (DBNull) field reads as an empty string.
+            If reader("Delete").ToString = "Yes" Then
 
-                strDocument = strDocument & "Doctor deleted and was originally added on " & CStr(reader("AddDate")) & vbCrLf
+                strDocument = strDocument & "Doctor deleted and was originally added on " & reader("AddDate").ToString & vbCrLf
 
             End If
 

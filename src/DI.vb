@@ -71,11 +71,11 @@ Public Class DI
             ' shows the first row's details.
             If CStr(dbreader("Illness")) = lbName.SelectedItem.ToString Then
                 tbIllness.Text = dbreader("Illness")
-                tbDoctor.Text = dbreader("Doctor")
+                tbDoctor.Text = dbreader("Doctor").ToString
                 rtbNotes.Clear()
-                rtbNotes.Text = dbreader("Notes")
-                tbSDoctor.Text = dbreader("SecondDoctor")
-                tbTDoctor.Text = dbreader("ThirdDoctor")
+                rtbNotes.Text = dbreader("Notes").ToString
+                tbSDoctor.Text = dbreader("SecondDoctor").ToString
+                tbTDoctor.Text = dbreader("ThirdDoctor").ToString
                 lblDate.Text = Today
                 Exit While
             End If

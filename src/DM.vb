@@ -70,13 +70,13 @@ Public Class DM
             ' fills the fields.
             If CStr(dr("Medication")) = lbName.SelectedItem.ToString Then
                 tbMed.Text = CStr(dr("Medication"))
-                ' Each column must be non-null here, because CStr on a DBNull throws.
-                tbDosage.Text = CStr(dr("Dosage"))
+                ' An empty (DBNull) column shows as an empty box.
+                tbDosage.Text = dr("Dosage").ToString
                 rtbNotes.Clear()
-                rtbNotes.Text = CStr(dr("Notes"))
-                tbDoctor.Text = CStr(dr("Doctor"))
-                tbPharmacy.Text = CStr(dr("Pharmacy"))
-                lblDate.Text = CStr(dr("Date"))
+                rtbNotes.Text = dr("Notes").ToString
+                tbDoctor.Text = dr("Doctor").ToString
+                tbPharmacy.Text = dr("Pharmacy").ToString
+                lblDate.Text = dr("Date").ToString
                 Exit Do
             End If
         Loop

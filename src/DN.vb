@@ -55,7 +55,7 @@ Public Class DN
             If strTitle = lbName.SelectedItem.ToString() Then
                 tbTitle.Text = Reader("Title")
                 rtbNotes.Clear()
-                rtbNotes.Text = Reader("Notes")
+                rtbNotes.Text = Reader("Notes").ToString
 
                 lblDate.Text = Today
                 Exit While
@@ -76,6 +76,9 @@ Public Class DN
         Dim rowsAffected As Integer
         Dim i As Integer
 
+        ' The picked note's title is the key, whatever the title box was edited to.
+        If lbName.SelectedIndex >= 0 Then tbTitle.Text = CStr(lbName.SelectedItem)
+
         Dim conn As New OleDbConnection(strCS)
         conn.Open()
 
@@ -87,8 +90,8 @@ Public Class DN
         ' The date is written as text in the current culture's short date format.
         cmdd.Parameters.AddWithValue("?", CStr(Today))
         cmdd.Parameters.AddWithValue("?", strFamily)
-        ' The row is chosen by the title box text, not the list selection, so editing the box
-        ' changes which notes get marked, and every active note with that title is marked.
+        ' The title box now holds the picked note's title; every active note with that title is
+        ' marked.
         cmdd.Parameters.AddWithValue("?", tbTitle.Text)
 
         rowsAffected = cmdd.ExecuteNonQuery

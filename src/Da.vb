@@ -51,28 +51,27 @@ Public Class DA
     End Sub
 
     Private Sub lbName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbName.SelectedIndexChanged
-        If lbName.Items.Count = 0 Then Exit Sub
+        If lbName.SelectedIndex < 0 Then Exit Sub
 
         ' Kept so the Delete click removes this same list position.
         indexsel = lbName.SelectedIndex
 
         Dim myConnection As New OleDbConnection(strCS)
         myConnection.Open()
-        Dim myCommand As New OleDbCommand("SELECT * FROM Appointments WHERE ID= ? AND Family=? AND Delete='No'", myConnection)
-        myCommand.Parameters.AddWithValue("@ID", CStr(lbName.SelectedIndex))
+        Dim myCommand As New OleDbCommand("SELECT * FROM Appointments WHERE Family=? AND Delete='No'", myConnection)
         myCommand.Parameters.AddWithValue("@Family", strFamily)
         Dim myReader As OleDbDataReader = myCommand.ExecuteReader
 
         While myReader.Read
-            ' The row ID and the list position are compared as text, and the first match fills the
+            ' The row's date and the selected date text are compared, and the first match fills the
             ' fields.
-            If CStr(myReader("ID")) = CStr(lbName.SelectedIndex) Then
-                tbDoctor.Text = myReader("Doctor")
-                tbAdd.Text = myReader("Address")
+            If CStr(myReader("Date")) = lbName.SelectedItem.ToString Then
+                tbDoctor.Text = myReader("Doctor").ToString
+                tbAdd.Text = myReader("Address").ToString
                 tbDate.Text = myReader("Date")
-                tbTime.Text = myReader("Time")
-                tbPhone.Text = myReader("Phone")
-                tbReason.Text = myReader("Reason")
+                tbTime.Text = myReader("Time").ToString
+                tbPhone.Text = myReader("Phone").ToString
+                tbReason.Text = myReader("Reason").ToString
                 ' Shows today's date beside the "Date Deleted:" label.
                 lblDate.Text = Today()
                 Exit While
@@ -89,22 +88,22 @@ Public Class DA
     End Sub
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
+        ' With no appointment selected there is nothing to delete.
+        If lbName.SelectedIndex < 0 Then Exit Sub
         Dim myConnection As New OleDbConnection(strCS)
         myConnection.Open()
-        Dim myCommand1 As New OleDbCommand("SELECT COUNT(*) FROM Appointments", myConnection)
-        Dim dr As Integer = myCommand1.ExecuteNonQuery()
 
-        ' The nine SET values come first and the three WHERE values last, matching the order of
-        ' the Add calls below. Every open row with this family, doctor and date text is updated.
+        ' The eight SET values come first and the three WHERE values last, matching the order of
+        ' the Add calls below. The row keeps its ID and is marked deleted. Every open row with this
+        ' family, doctor and date text is updated.
         Dim strUpdate As String = _
-                   "UPDATE [Appointments] SET [ID] = ?, [Family] = ?" & _
+                   "UPDATE [Appointments] SET [Family] = ?" & _
                    ", [Doctor] = ?, [Address] = ?" & _
                    ", [Date] = ?, [Time] = ?" & _
                    ", [Phone] = ?, [Reason] = ?" & _
-                   ", [DateAdded] = ?" & _
+                   ", [DateAdded] = ?, [Delete] = 'Yes'" & _
                    " WHERE Family = ? AND Delete = '" & "No" & "' AND Doctor = ? AND Date = ?"
         Dim myCommand As New OleDbCommand(strUpdate, myConnection)
-        myCommand.Parameters.AddWithValue("@ID", CStr(dr))
         myCommand.Parameters.AddWithValue("@Family", strFamily)
         myCommand.Parameters.AddWithValue("@Doctor", tbDoctor.Text)
         myCommand.Parameters.AddWithValue("@Address", tbAdd.Text)

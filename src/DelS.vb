@@ -70,11 +70,11 @@ Public Class DelS
             Do While dr.Read
                 If CStr(dr("Surgery")) = lbName.SelectedItem.ToString() Then
                     tbIllness.Text = dr("Surgery")
-                    tbDoctor.Text = dr("Doctor")
+                    tbDoctor.Text = dr("Doctor").ToString
                     rtbNotes.Clear()
-                    rtbNotes.Text = dr("Notes")
-                    tbSDoctor.Text = dr("SecondDoctor")
-                    tbTDoctor.Text = dr("ThirdDoctor")
+                    rtbNotes.Text = dr("Notes").ToString
+                    tbSDoctor.Text = dr("SecondDoctor").ToString
+                    tbTDoctor.Text = dr("ThirdDoctor").ToString
                     lblDate.Text = Today
                     Exit Do
                 End If

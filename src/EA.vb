@@ -7,7 +7,7 @@ Imports System.IO
 Public Class EA
     Dim strCS As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=Doctor.mdb"
     Dim strFamily As String
-    Dim intID As Integer
+    Dim intID As Integer = -1
 
     Private Sub EA_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         tbDoctor.Text = ""
@@ -80,9 +80,7 @@ Public Class EA
         'Find the Doctor record that is currently selected in the list box
 
         'Create a command object for fetching data
-        cmd = New OleDbCommand("SELECT * FROM Appointments WHERE ID= ? AND Family=? AND Delete='No'", cn)
-        ' The ID looked up is the zero-based list position, passed as text.
-        cmd.Parameters.AddWithValue("?", CStr(lbName.SelectedIndex))
+        cmd = New OleDbCommand("SELECT * FROM Appointments WHERE Family=? AND Delete='No'", cn)
         cmd.Parameters.AddWithValue("?", strFamily)
 
         'Create a data reader object for using to loop through recrods
@@ -93,12 +91,14 @@ Public Class EA
             ' Only the first row whose Date text equals the selected item fills the form.
             If CStr(dread("Date")) = lbName.SelectedItem.ToString Then
                 'Match found, close the reader and fill in the form fields
-                tbDoctor.Text = dread("Doctor")
-                tbAdd.Text = dread("Address")
+                tbDoctor.Text = dread("Doctor").ToString
+                tbAdd.Text = dread("Address").ToString
                 tbDate.Text = dread("Date")
-                tbTime.Text = dread("Time")
-                tbPhone.Text = dread("Phone")
-                tbReason.Text = dread("Reason")
+                tbTime.Text = dread("Time").ToString
+                tbPhone.Text = dread("Phone").ToString
+                tbReason.Text = dread("Reason").ToString
+                ' Submit saves to this row, found by its stored ID.
+                intID = dread("ID")
                 ' Shows today's date, not the stored DateAdded value.
                 lblDate.Text = Today
                 Exit While
@@ -120,27 +120,20 @@ Public Class EA
 
     Private Sub btnSubmit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSubmit.Click
         'Conect to the database and record the updates
-        Dim cmd, cmd2 As OleDbCommand
+        Dim cmd As OleDbCommand
         Dim intRecords As Integer
         Dim strUpdate As String
         Dim cn As New OleDbConnection(strCS)
         cn.Open()
 
-        'Find out how many records(rows) are in the table
-        cmd2 = New OleDbCommand("SELECT COUNT(*) FROM Appointments", cn)
-
-        'Execute a query on the table and find the total number of existing records
-        intRecords = cmd2.ExecuteNonQuery()
-
         'Create an update SQL query command
-        strUpdate = ("UPDATE [Appointments] SET [ID] = ?, [Family] = ?, [Doctor] = ?, [Address] = ?, [Date] = ?, [Time] = ?" & _
-            ", [Phone] = ?, [Reason] = ?, [DateAdded] = ? WHERE Family = ? AND Delete = 'No' AND Doctor = ? AND Date = ?")
+        strUpdate = ("UPDATE [Appointments] SET [Family] = ?, [Doctor] = ?, [Address] = ?, [Date] = ?, [Time] = ?" & _
+            ", [Phone] = ?, [Reason] = ?, [DateAdded] = ? WHERE Family = ? AND Delete = 'No' AND ID = ?")
 
         'Create a command that updates this record with the form fields
         cmd = New OleDbCommand(strUpdate, cn)
         ' OleDb ignores parameter names and binds by position, so these values must stay in the
         ' same order as the ? marks in strUpdate.
-        cmd.Parameters.AddWithValue("?", CStr(intRecords))
         cmd.Parameters.AddWithValue("?", strFamily)
         cmd.Parameters.AddWithValue("?", tbDoctor.Text)
         cmd.Parameters.AddWithValue("?", tbAdd.Text)
@@ -150,15 +143,14 @@ Public Class EA
         cmd.Parameters.AddWithValue("?", tbReason.Text)
         ' DateAdded is stored as text in the current culture's short date format.
         cmd.Parameters.AddWithValue("?", CStr(Today))
-        ' Rows are matched by family, doctor and date as they now stand in the text boxes, so a
-        ' changed doctor or date is matched by its new value, and every non-deleted row that
-        ' matches is updated.
+        ' The row is the selected appointment, found by its stored ID, so a changed doctor or date
+        ' is saved to it; the row keeps its ID.
         cmd.Parameters.AddWithValue("?", strFamily)
-        cmd.Parameters.AddWithValue("?", tbDoctor.Text)
-        cmd.Parameters.AddWithValue("?", tbDate.Text)
+        cmd.Parameters.AddWithValue("?", CStr(intID))
 
         'Perform the sql query by executing the command
         intRecords = cmd.ExecuteNonQuery()
+        If lbName.SelectedIndex >= 0 Then lbName.Items(lbName.SelectedIndex) = tbDate.Text
 
         tbDoctor.Text = ""
         tbAdd.Text = ""

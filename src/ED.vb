@@ -67,11 +67,11 @@ Public Class ED
             ' the selected item fills the fields.
             If CStr(objReader.Item("Name")) = lbName.SelectedItem.ToString Then
                 tbName.Text = CStr(objReader.Item("Name"))
-                tbAdd1.Text = CStr(objReader.Item("Address1"))
-                tbAdd2.Text = CStr(objReader.Item("Address2"))
-                tbPhone.Text = CStr(objReader.Item("Phone"))
-                tbType.Text = CStr(objReader.Item("Type"))
-                lblDate.Text = CStr(objReader.Item("Date"))
+                tbAdd1.Text = objReader.Item("Address1").ToString
+                tbAdd2.Text = objReader.Item("Address2").ToString
+                tbPhone.Text = objReader.Item("Phone").ToString
+                tbType.Text = objReader.Item("Type").ToString
+                lblDate.Text = objReader.Item("Date").ToString
                 Exit While
             End If
         End While
@@ -88,16 +88,18 @@ Public Class ED
 
         objConnection.Open()
 
-        ' The typed name must match exactly one listed doctor; a new name (zero matches) or a
-        ' duplicate name is refused.
+        ' The picked doctor and the other listed doctors with the typed name must come to exactly
+        ' one, so the picked doctor may keep its name or take a new one, but not another's. With
+        ' none picked, the typed name must match exactly one listed doctor.
         For i As Integer = 0 To lbName.Items.Count - 1
-            If CStr(lbName.Items.Item(i)) = tbName.Text Then
+            If CStr(lbName.Items.Item(i)) = tbName.Text OrElse i = lbName.SelectedIndex Then
                 intNameCount = intNameCount + 1
             End If
         Next
 
         If intNameCount <> 1 Then
             MsgBox("Not editing just one doctor")
+            objConnection.Close()
             Exit Sub
         End If
         strSQL = "UPDATE [Doctor] SET [Family] = ?, [Name] = ?, [Address1] = ?, " & _
@@ -106,7 +108,7 @@ Public Class ED
 
         objCommand = New OleDbCommand(strSQL, objConnection)
         ' There are nine values in SQL order. Family and name appear twice, first for SET and then
-        ' for WHERE, so the row updated is the one whose name equals the text box.
+        ' for WHERE, where the name is the picked doctor's stored one, or the typed one if none.
         objCommand.Parameters.AddWithValue("?", strFamily)
         objCommand.Parameters.AddWithValue("?", tbName.Text)
         objCommand.Parameters.AddWithValue("?", tbAdd1.Text)
@@ -116,9 +118,10 @@ Public Class ED
         ' CStr formats today's date with the current culture's short date pattern.
         objCommand.Parameters.AddWithValue("?", CStr(Today))
         objCommand.Parameters.AddWithValue("?", strFamily)
-        objCommand.Parameters.AddWithValue("?", tbName.Text)
+        objCommand.Parameters.AddWithValue("?", If(lbName.SelectedIndex < 0, tbName.Text, lbName.SelectedItem))
 
         intRecordsAffected = objCommand.ExecuteNonQuery()
+        If lbName.SelectedIndex >= 0 Then lbName.Items(lbName.SelectedIndex) = tbName.Text
 
         tbName.Text = "" : tbAdd1.Text = "" : tbAdd2.Text = "" : tbPhone.Text = "" : tbType.Text = "" : lblDate.Text = ""
 

@@ -54,11 +54,11 @@ Public Class EI
             ' the first equal name wins.
             If CStr(dr.Item("Illness")) = lbName.SelectedItem.ToString Then
                 tbIllness.Text = CStr(dr.Item("Illness"))
-                tbDoctor.Text = CStr(dr.Item("Doctor"))
+                tbDoctor.Text = dr.Item("Doctor").ToString
                 rtbNotes.Clear()
-                rtbNotes.Text = CStr(dr.Item("Notes"))
-                tbSDoctor.Text = CStr(dr.Item("SecondDoctor"))
-                tbTDoctor.Text = CStr(dr.Item("ThirdDoctor"))
+                rtbNotes.Text = dr.Item("Notes").ToString
+                tbSDoctor.Text = dr.Item("SecondDoctor").ToString
+                tbTDoctor.Text = dr.Item("ThirdDoctor").ToString
                 lblDate.Text = Today
                 Exit While
             End If
@@ -72,13 +72,15 @@ Public Class EI
         conn.Open()
         Dim count As Integer
         Dim icount As Integer = 0
-        ' Exactly one list entry may equal the entered illness. Zero means no listed row would
-        ' match, and more than one would update every duplicate row.
+        ' The picked entry and the other entries equal to the entered illness must come to exactly
+        ' one, so the picked illness may keep its name or take a new one, but not another's. With
+        ' none picked, exactly one entry must equal it; more would update every duplicate row.
         For i As Integer = 0 To lbName.Items.Count - 1
-            If CStr(lbName.Items.Item(i)) = tbIllness.Text Then icount += 1
+            If CStr(lbName.Items.Item(i)) = tbIllness.Text OrElse i = lbName.SelectedIndex Then icount += 1
         Next
         If icount <> 1 Then
             MsgBox("Not editing, just one of the same illness allowed")
+            conn.Close()
             Exit Sub
         End If
         Dim strSave As String
@@ -95,8 +97,9 @@ Public Class EI
         ' The date is stored as text formatted by the current culture.
         cmd.Parameters.AddWithValue("@Date", CStr(Today))
         cmd.Parameters.AddWithValue("@WhereFamily", strFamily)
-        cmd.Parameters.AddWithValue("@WhereIllness", tbIllness.Text)
+        cmd.Parameters.AddWithValue("@WhereIllness", If(lbName.SelectedIndex < 0, tbIllness.Text, lbName.SelectedItem))
         count = cmd.ExecuteNonQuery
+        If lbName.SelectedIndex >= 0 Then lbName.Items(lbName.SelectedIndex) = tbIllness.Text
         tbIllness.Text = ""
         tbDoctor.Text = ""
         rtbNotes.Clear()

@@ -55,12 +55,12 @@ Public Class EM
         While dr.Read()
             If CStr(dr.Item("Medication")) = lbName.SelectedItem.ToString() Then
                 tbMed.Text = dr.Item("Medication")
-                tbDosage.Text = dr.Item("Dosage")
+                tbDosage.Text = dr.Item("Dosage").ToString
                 rtbNotes.Clear()
-                rtbNotes.Text = dr.Item("Notes")
-                tbDoctor.Text = dr.Item("Doctor")
-                tbPharmacy.Text = dr.Item("Pharmacy")
-                lblDate.Text = dr.Item("Date")
+                rtbNotes.Text = dr.Item("Notes").ToString
+                tbDoctor.Text = dr.Item("Doctor").ToString
+                tbPharmacy.Text = dr.Item("Pharmacy").ToString
+                lblDate.Text = dr.Item("Date").ToString
                 Exit While
             End If
         End While
@@ -74,15 +74,17 @@ Public Class EM
         Dim strSQL As String
         cn = New OleDbConnection(strCS)
         cn.Open()
-        ' Counts list entries equal to the edited name. The update runs only when exactly one
-        ' matches, so a new name (0) or a duplicated one (2 or more) is refused.
+        ' Counts the picked entry and the other entries equal to the edited name. The update runs
+        ' only when that is exactly one, so the picked medication may keep its name or take a new
+        ' one, but not another's. With none picked, the name must match exactly one entry.
         For i = 0 To lbName.Items.Count - 1
-            If CStr(lbName.Items(i)) = tbMed.Text Then
+            If CStr(lbName.Items(i)) = tbMed.Text OrElse i = lbName.SelectedIndex Then
                 count += 1
             End If
         Next
         If count <> 1 Then
             MsgBox("Not editing, just one of the same medication allowed")
+            cn.Close()
         Else
             ' OleDb matches parameters by position, not by name, so the nine AddWithValue calls
             ' below must follow the order of the ? marks. Family and Medication each appear twice,
@@ -106,10 +108,10 @@ Public Class EM
             cmd.Parameters.AddWithValue("@Pharmacy", tbPharmacy.Text)
             cmd.Parameters.AddWithValue("@Date", CStr(Today))
             cmd.Parameters.AddWithValue("@WhereFamily", strFamily)
-            ' The WHERE uses the edited name, so the row is found only if the name was left
-            ' unchanged.
-            cmd.Parameters.AddWithValue("@WhereMedication", tbMed.Text)
+            ' The WHERE uses the picked entry's stored name, or the typed one when none is picked.
+            cmd.Parameters.AddWithValue("@WhereMedication", If(lbName.SelectedIndex < 0, tbMed.Text, lbName.SelectedItem))
             rows = cmd.ExecuteNonQuery()
+            If lbName.SelectedIndex >= 0 Then lbName.Items(lbName.SelectedIndex) = tbMed.Text
             tbMed.Text = ""
             tbDosage.Text = ""
             rtbNotes.Clear()

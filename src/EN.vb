@@ -73,7 +73,7 @@ Public Class EN
 
                 tbTitle.Text = objReader.Item("Title")
                 rtbNotes.Clear()
-                rtbNotes.Text = objReader.Item("Notes")
+                rtbNotes.Text = objReader.Item("Notes").ToString
                 lblDate.Text = Today
                 Exit Do
             End If
@@ -93,8 +93,8 @@ Public Class EN
         objConnection.Open()
 
         ' Parameters must be added in placeholder order: three for SET, then Family and Title for
-        ' WHERE. The row is found by the text in tbTitle, so the title must still equal the stored
-        ' one.
+        ' WHERE. The row is found by the picked note's stored title, so the title may be edited;
+        ' with none picked, by the text in tbTitle.
         strSQL = "UPDATE [Notes] SET [Family] = ?, [Title] = ?, [Notes] = ?, [Date] = '" & _
             Today & "' WHERE Family = ? AND Delete = 'No' AND Title = ?"
 
@@ -104,10 +104,11 @@ Public Class EN
         objCommand.Parameters.AddWithValue("@Title", tbTitle.Text)
         objCommand.Parameters.AddWithValue("@Notes", rtbNotes.Text)
         objCommand.Parameters.AddWithValue("@WhereFamily", strFamily)
-        objCommand.Parameters.AddWithValue("@WhereTitle", tbTitle.Text)
+        objCommand.Parameters.AddWithValue("@WhereTitle", If(lbName.SelectedIndex < 0, tbTitle.Text, lbName.SelectedItem))
 
         ' Every undeleted note of this member with that title is updated, not just one.
         intNoRecords = objCommand.ExecuteNonQuery
+        If lbName.SelectedIndex >= 0 Then lbName.Items(lbName.SelectedIndex) = tbTitle.Text
         tbTitle.Text = ""
         rtbNotes.Clear()
         lblDate.Text = Today

@@ -72,11 +72,11 @@ Public Class EditS
             ' and ends the loop.
             If CStr(MyReader("Surgery")) = lbName.SelectedItem.ToString() Then
                 tbIllness.Text = MyReader("Surgery")
-                tbDoctor.Text = MyReader("Doctor")
+                tbDoctor.Text = MyReader("Doctor").ToString
                 rtbNotes.Clear()
-                rtbNotes.Text = MyReader("Notes")
-                tbSDoctor.Text = MyReader("SecondDoctor")
-                tbTDoctor.Text = MyReader("ThirdDoctor")
+                rtbNotes.Text = MyReader("Notes").ToString
+                tbSDoctor.Text = MyReader("SecondDoctor").ToString
+                tbTDoctor.Text = MyReader("ThirdDoctor").ToString
                 lblDate.Text = Today()
                 Exit While
             End If
@@ -97,13 +97,15 @@ Public Class EditS
 
         Dim counter As Integer = 0
         For index As Integer = counter To lbName.Items.Count - 1 Step 1
-            If CStr(lbName.Items(index)) = tbIllness.Text Then
+            If CStr(lbName.Items(index)) = tbIllness.Text OrElse index = lbName.SelectedIndex Then
                 NumberEqual = NumberEqual + 1
             End If
         Next
 
-        ' Saving goes ahead only when exactly one listed surgery equals the typed name; zero or
-        ' several matches refuse it. The WHERE below finds the row by that same typed name.
+        ' Saving goes ahead only when the picked surgery and the other listed surgeries with the
+        ' typed name come to exactly one, so the picked one may keep its name or take a new one,
+        ' but not another's; with none picked, exactly one must equal the typed name. The WHERE
+        ' below finds the row by the picked surgery's stored name, or the typed one if none.
         If NumberEqual <> 1 Then
             MsgBox("Not editing, just one unique name allowed")
             MyConnection.Close()
@@ -124,8 +126,9 @@ Public Class EditS
         ' Stored as text in the current culture's short date format.
         MyCommand.Parameters.AddWithValue("?", CStr(Today()))
         MyCommand.Parameters.AddWithValue("?", strFamily)
-        MyCommand.Parameters.AddWithValue("?", tbIllness.Text)
+        MyCommand.Parameters.AddWithValue("?", If(lbName.SelectedIndex < 0, tbIllness.Text, lbName.SelectedItem))
         MyNumber = MyCommand.ExecuteNonQuery()
+        If lbName.SelectedIndex >= 0 Then lbName.Items(lbName.SelectedIndex) = tbIllness.Text
 
         tbIllness.Text = ""
         tbDoctor.Text = ""

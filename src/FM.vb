@@ -30,12 +30,12 @@ Public Class FM
          'set text of textbox to Family That Doctor is using
          If CStr(Rdr("Name")) = strFamily Then
             tbName.Text = Rdr("Name")
-            tbAdd.Text = Rdr("Address")
-            tbWork.Text = Rdr("WorkPhone")
-            tbPhone.Text = Rdr("HomePhone")
-            tbHN.Text = Rdr("Health")
-            tbIns.Text = Rdr("Insurance")
-            tbInsPhone.Text = Rdr("InsurancePhone")
+            tbAdd.Text = Rdr("Address").ToString
+            tbWork.Text = Rdr("WorkPhone").ToString
+            tbPhone.Text = Rdr("HomePhone").ToString
+            tbHN.Text = Rdr("Health").ToString
+            tbIns.Text = Rdr("Insurance").ToString
+            tbInsPhone.Text = Rdr("InsurancePhone").ToString
          End If
       Loop
       Rdr.Close()
@@ -70,12 +70,12 @@ Public Class FM
          ' Only the first row whose name matches exactly is shown.
          If CStr(Rdr("Name")) = lbName.SelectedItem.ToString Then
             tbName.Text = Rdr("Name")
-            tbAdd.Text = Rdr("Address")
-            tbWork.Text = Rdr("WorkPhone")
-            tbPhone.Text = Rdr("HomePhone")
-            tbHN.Text = Rdr("Health")
-            tbIns.Text = Rdr("Insurance")
-            tbInsPhone.Text = Rdr("InsurancePhone")
+            tbAdd.Text = Rdr("Address").ToString
+            tbWork.Text = Rdr("WorkPhone").ToString
+            tbPhone.Text = Rdr("HomePhone").ToString
+            tbHN.Text = Rdr("Health").ToString
+            tbIns.Text = Rdr("Insurance").ToString
+            tbInsPhone.Text = Rdr("InsurancePhone").ToString
             Exit Do
          End If
       Loop

@@ -97,7 +97,7 @@ Public Class IH
         End If
 
         ' Calculate the number of lines per page.
-        pagenumber = e.MarginBounds.Height / pf.GetHeight(e.Graphics)
+        pagenumber = Int(e.MarginBounds.Height / pf.GetHeight(e.Graphics))
 
         ' Print each line of the file.
         While linecount < pagenumber
@@ -113,8 +113,8 @@ Public Class IH
             linecount = linecount + 1
         End While
 
-        ' If printline is not Nothing, print another page.
-        If printline IsNot Nothing Then
+        ' If the file still holds a line, print another page.
+        If file.Peek() <> -1 Then
             e.HasMorePages = True
         Else
             e.HasMorePages = False
@@ -127,6 +127,7 @@ Public Class IH
 
         Dim ps As PageSettings = pd.DefaultPageSettings
         ' pageprint measures and draws with this font, so it must exist before the first page.
+        pages = 0
         pf = New Font("Times New Roman", 10)
 
     End Sub
@@ -152,16 +153,16 @@ Public Class IH
             Loop Until x > 50
             strDocument = strDocument & vbCrLf
 
-            strDocument = strDocument & CStr(myreader2010("Illness")) & vbCrLf
-            strDocument = strDocument & CStr(myreader2010("Doctor")) & vbCrLf
-            strDocument = strDocument & CStr(myreader2010("Notes")) & vbCrLf
-            strDocument = strDocument & CStr(myreader2010("SecondDoctor")) & vbCrLf
-            strDocument = strDocument & CStr(myreader2010("ThirdDoctor")) & vbCrLf
-            strDocument = strDocument & CStr(myreader2010("Date")) & vbCrLf
+            strDocument = strDocument & myreader2010("Illness").ToString & vbCrLf
+            strDocument = strDocument & myreader2010("Doctor").ToString & vbCrLf
+            strDocument = strDocument & myreader2010("Notes").ToString & vbCrLf
+            strDocument = strDocument & myreader2010("SecondDoctor").ToString & vbCrLf
+            strDocument = strDocument & myreader2010("ThirdDoctor").ToString & vbCrLf
+            strDocument = strDocument & myreader2010("Date").ToString & vbCrLf
 
             ' Only the exact text Yes marks an entry as deleted.
-            If CStr(myreader2010("Delete")) = "Yes" Then
-                strDocument = strDocument & "Illness Deleted and was originally added on " & CStr(myreader2010("AddDate")) & vbCrLf
+            If myreader2010("Delete").ToString = "Yes" Then
+                strDocument = strDocument & "Illness Deleted and was originally added on " & myreader2010("AddDate").ToString & vbCrLf
             End If
 
         Loop

@@ -65,7 +65,7 @@ Public Class LA
         Dim dr As OleDbDataReader
         Dim cmd As OleDbCommand
         cn.Open()
-        cmd = New OleDbCommand("SELECT * FROM Appointments WHERE [ID]='" & lbName.SelectedIndex & "' AND Family=? AND Delete='No'", cn)
+        cmd = New OleDbCommand("SELECT * FROM Appointments WHERE Family=? AND Delete='No'", cn)
         cmd.Parameters.AddWithValue("Family", strFamily)
         dr = cmd.ExecuteReader()
 
@@ -73,14 +73,13 @@ Public Class LA
             ' Only a row whose Date text equals the chosen list entry fills the boxes. When no row
             ' matches, the boxes keep whatever they showed before.
             If (CStr(dr.Item("Date")) = lbName.SelectedItem.ToString) Then
-                tbDoctor.Text = dr.Item("Doctor")
-                tbAdd.Text = dr.Item("Address")
+                tbDoctor.Text = dr.Item("Doctor").ToString
+                tbAdd.Text = dr.Item("Address").ToString
                 tbDate.Text = dr.Item("Date")
-                tbTime.Text = dr.Item("Time")
-                tbPhone.Text = dr.Item("Phone")
-                tbReason.Text = dr.Item("Reason")
-                ' Shows the date the appointment was selected, not a value read from the row.
-                lblDate.Text = Today()
+                tbTime.Text = dr.Item("Time").ToString
+                tbPhone.Text = dr.Item("Phone").ToString
+                tbReason.Text = dr.Item("Reason").ToString
+                lblDate.Text = dr.Item("DateAdded").ToString
                 Exit While
             End If
         End While
@@ -128,15 +127,14 @@ Public Class LA
                 strDocument = strDocument & "-"
             Next
             strDocument = strDocument & vbCrLf
-            ' CStr throws on a null column. This runs before the Try in the caller, so one empty
-            ' field stops the report.
-            strDocument = strDocument & CStr(dr.Item("Doctor")) & vbCrLf
-            strDocument = strDocument & CStr(dr.Item("Address")) & vbCrLf
-            strDocument = strDocument & CStr(dr.Item("Date")) & vbCrLf
-            strDocument = strDocument & CStr(dr.Item("Time")) & vbCrLf
-            strDocument = strDocument & CStr(dr.Item("Phone")) & vbCrLf
-            strDocument = strDocument & CStr(dr.Item("Reason")) & vbCrLf
-            strDocument = strDocument & CStr(dr.Item("DateAdded")) & vbCrLf
+            ' An empty (DBNull) column gives an empty line.
+            strDocument = strDocument & dr.Item("Doctor").ToString & vbCrLf
+            strDocument = strDocument & dr.Item("Address").ToString & vbCrLf
+            strDocument = strDocument & dr.Item("Date").ToString & vbCrLf
+            strDocument = strDocument & dr.Item("Time").ToString & vbCrLf
+            strDocument = strDocument & dr.Item("Phone").ToString & vbCrLf
+            strDocument = strDocument & dr.Item("Reason").ToString & vbCrLf
+            strDocument = strDocument & dr.Item("DateAdded").ToString & vbCrLf
         End While
         dr.Close()
         cn.Close()
@@ -209,7 +207,7 @@ Public Class LA
             e.PageSettings.Landscape = False
         End If
         'Calculate the number of lines per page
-        linesPerPage = e.MarginBounds.Height / pf.GetHeight(e.Graphics)
+        linesPerPage = Int(e.MarginBounds.Height / pf.GetHeight(e.Graphics))
         'Print each line of the file
         Do While lineCount < linesPerPage
             ' The reader stays open across PrintPage calls, so each page continues from the line
@@ -225,7 +223,7 @@ Public Class LA
             lineCount += 1
         Loop
         'If more lines exist, print another page
-        If Not line Is Nothing Then
+        If file.Peek() <> -1 Then
             e.HasMorePages = True
         Else
             e.HasMorePages = False
@@ -241,6 +239,7 @@ Public Class LA
         Dim pdPageSettings As System.Drawing.Printing.PageSettings
         pdPageSettings = pd.DefaultPageSettings 'Use the default page settings
         'Specify the font to be used while printing
+        pages = 0
         pf = New System.Drawing.Font("Times New Roman", 10)
     End Sub
 

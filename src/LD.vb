@@ -70,11 +70,11 @@ Public Class LD
             ' returned is shown for either of them.
             If CStr(dr("Name")) = lbName.SelectedItem.ToString Then
                 tbName.Text = dr("Name")
-                tbAdd1.Text = dr("Address1")
-                tbAdd2.Text = dr("Address2")
-                tbPhone.Text = dr("Phone")
-                tbType.Text = dr("Type")
-                lblDate.Text = dr("Date")
+                tbAdd1.Text = dr("Address1").ToString
+                tbAdd2.Text = dr("Address2").ToString
+                tbPhone.Text = dr("Phone").ToString
+                tbType.Text = dr("Type").ToString
+                lblDate.Text = dr("Date").ToString
                 Exit Do
             End If
         Loop
@@ -199,9 +199,9 @@ Public Class LD
             e.PageSettings.Landscape = False
         End If
 
-        ' linesPerPage stays fractional, and the loop below runs while count is below it. For
-        ' example, 57.7 lets 58 lines through.
-        linesPerPage = e.MarginBounds.Height / Me.pf.GetHeight(e.Graphics)
+        ' linesPerPage counts whole lines only, and the loop below runs while count is below it.
+        ' For example, 57.7 lets 57 lines through.
+        linesPerPage = Int(e.MarginBounds.Height / Me.pf.GetHeight(e.Graphics))
 
         While count < linesPerPage
             line = Me.file.ReadLine()
@@ -212,7 +212,7 @@ Public Class LD
             e.Graphics.DrawString(line, Me.pf, System.Drawing.Brushes.Black, leftMargin, yPos, New StringFormat)
             count = count + 1
         End While
-        If Not line Is Nothing Then e.HasMorePages = True Else e.HasMorePages = False
+        If Me.file.Peek() <> -1 Then e.HasMorePages = True Else e.HasMorePages = False
     End Sub
 
     Private Sub endprint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
@@ -223,6 +223,7 @@ Public Class LD
         Dim ps As PageSettings = Me.pd.DefaultPageSettings
         ' pageprint measures and draws with pf, so the font has to exist before the first
         ' PrintPage.
+        Me.pages = 0
         Me.pf = New Font("Times New Roman", 10.0)
     End Sub
 

@@ -76,14 +76,13 @@ Public Class LI
             ' earlier row.
             If CStr(dr("Illness")) = lbName.SelectedItem.ToString Then
                 tbIllness.Text = dr("Illness")
-                tbDoctor.Text = dr("Doctor")
+                tbDoctor.Text = dr("Doctor").ToString
                 rtbNotes.Clear()
-                rtbNotes.Text = dr("Notes")
-                tbSDoctor.Text = dr("SecondDoctor")
-                tbTDoctor.Text = dr("ThirdDoctor")
-                ' Shows today's date, not the row's Date field, and the single printout takes its
-                ' date line from here.
-                lblDate.Text = Today
+                rtbNotes.Text = dr("Notes").ToString
+                tbSDoctor.Text = dr("SecondDoctor").ToString
+                tbTDoctor.Text = dr("ThirdDoctor").ToString
+                ' The row's Date field; the single printout takes its date line from here.
+                lblDate.Text = dr("Date").ToString
                 Exit Do
             End If
         Loop
@@ -129,13 +128,13 @@ Public Class LI
                 strDocument = strDocument & "-"
             Next
             strDocument = strDocument & vbCrLf
-            strDocument = strDocument & CStr(dr("Illness")) & vbCrLf
-            strDocument = strDocument & CStr(dr("Doctor")) & vbCrLf
-            strDocument = strDocument & CStr(dr("Notes")) & vbCrLf
-            strDocument = strDocument & CStr(dr("SecondDoctor")) & vbCrLf
-            strDocument = strDocument & CStr(dr("ThirdDoctor")) & vbCrLf
+            strDocument = strDocument & dr("Illness").ToString & vbCrLf
+            strDocument = strDocument & dr("Doctor").ToString & vbCrLf
+            strDocument = strDocument & dr("Notes").ToString & vbCrLf
+            strDocument = strDocument & dr("SecondDoctor").ToString & vbCrLf
+            strDocument = strDocument & dr("ThirdDoctor").ToString & vbCrLf
             ' Unlike the single printout, each entry here prints the stored Date field.
-            strDocument = strDocument & CStr(dr("Date")) & vbCrLf
+            strDocument = strDocument & dr("Date").ToString & vbCrLf
         Loop
         dr.Close()
         objConnection.Close()
@@ -199,7 +198,7 @@ Public Class LI
         End If
         ' now we figure out how many lines fit on the page
         ' we need the fontheight of our printerfont(as displayed on screen)
-        linesonpage = e.MarginBounds.Height / pf.GetHeight(e.Graphics)
+        linesonpage = Int(e.MarginBounds.Height / pf.GetHeight(e.Graphics))
         Do While count < linesonpage
             line = file.ReadLine()  ' read a line from the file
             ' ReadLine returns Nothing once the reader reaches the end of the file.
@@ -208,8 +207,8 @@ Public Class LI
             e.Graphics.DrawString(line, pf, Brushes.Black, leftmargin, yPos, New StringFormat())  ' do the printing
             count += 1
         Loop
-        ' A line still held here means the page filled before the text ran out.
-        If Not line Is Nothing Then  ' if we have more text to print     
+        ' A line still unread means the page filled before the text ran out.
+        If file.Peek() <> -1 Then  ' if we have more text to print     
             e.HasMorePages = True  ' tell the printdocument that there are more pages to print
         Else  ' we are done printing
             e.HasMorePages = False  ' and tell the printdocument that we should spare the paper
@@ -223,6 +222,7 @@ Public Class LI
     Private Sub beginprint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
         Dim pagesetup As PageSettings = pd.DefaultPageSettings  ' acquire the default pagesettings for the printout
         ' The font is created per print job and disposed in endprint.
+        pages = 0
         pf = New Font("Times New Roman", 10)  ' construct the new font to use
     End Sub
 

@@ -66,12 +66,12 @@ Public Class LM
             ' one the reader returns fills the fields.
             If CStr(reader.Item("Medication")) = lbName.SelectedItem.ToString Then
                 tbMed.Text = CStr(reader.Item("Medication"))
-                tbDosage.Text = CStr(reader.Item("Dosage"))
+                tbDosage.Text = reader.Item("Dosage").ToString
                 rtbNotes.Clear()
-                rtbNotes.Text = CStr(reader.Item("Notes"))
-                tbDoctor.Text = CStr(reader.Item("Doctor"))
-                tbPharmacy.Text = CStr(reader.Item("Pharmacy"))
-                lblDate.Text = CStr(reader.Item("Date"))
+                rtbNotes.Text = reader.Item("Notes").ToString
+                tbDoctor.Text = reader.Item("Doctor").ToString
+                tbPharmacy.Text = reader.Item("Pharmacy").ToString
+                lblDate.Text = reader.Item("Date").ToString
                 Exit Do
             End If
         Loop
@@ -111,12 +111,12 @@ Public Class LM
                 strDocument &= "-"
             Next
             strDocument &= vbCrLf
-            strDocument &= CStr(reader.Item("Medication")) & vbCrLf
-            strDocument &= CStr(reader.Item("Dosage")) & vbCrLf
-            strDocument &= CStr(reader.Item("Notes")) & vbCrLf
-            strDocument &= CStr(reader.Item("Doctor")) & vbCrLf
-            strDocument &= CStr(reader.Item("Pharmacy")) & vbCrLf
-            strDocument &= CStr(reader.Item("Date")) & vbCrLf
+            strDocument &= reader.Item("Medication").ToString & vbCrLf
+            strDocument &= reader.Item("Dosage").ToString & vbCrLf
+            strDocument &= reader.Item("Notes").ToString & vbCrLf
+            strDocument &= reader.Item("Doctor").ToString & vbCrLf
+            strDocument &= reader.Item("Pharmacy").ToString & vbCrLf
+            strDocument &= reader.Item("Date").ToString & vbCrLf
         Loop
         reader.Close()
         connection.Close()
@@ -184,9 +184,9 @@ Public Class LM
         End If
         leftMargin = e.MarginBounds.Left
         topMargin = e.MarginBounds.Top
-        ' This is the number of lines that fit on a page. For example, a margin area 900 units
-        ' high with a 15-unit line height gives 60 lines.
-        size = e.MarginBounds.Height / pf.GetHeight(e.Graphics)
+        ' This is the number of whole lines that fit on a page. For example, a margin area 900
+        ' units high with a 16-unit line height gives 56 lines.
+        size = Int(e.MarginBounds.Height / pf.GetHeight(e.Graphics))
 
         While count < size
 
@@ -200,9 +200,8 @@ Public Class LM
             count += 1
         End While
 
-        ' A non-null last line means the page filled before the file ended, so another page is
-        ' requested.
-        If text IsNot Nothing Then
+        ' Another page is requested only while the file still holds a line.
+        If file.Peek() <> -1 Then
             e.HasMorePages = True
         Else
             e.HasMorePages = False
@@ -216,6 +215,7 @@ Public Class LM
         Dim pageSetup As PageSettings = pd.DefaultPageSettings
         ' The font is created for each job here and disposed in EndPrint; pageprint depends on it
         ' existing.
+        pages = 0
         pf = New Font("Times New Roman", 10)
     End Sub
     Private Sub btnPrintall_Click(sender As System.Object, e As System.EventArgs) Handles btnPrintAll.Click

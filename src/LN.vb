@@ -89,8 +89,8 @@ Public Class LN
             If (CStr(reader("Title")) = lbName.SelectedItem.ToString) Then
                 tbTitle.Text = CStr(reader("Title"))
                 rtbNotes.Clear()
-                rtbNotes.Text = CStr(reader("Notes"))
-                lblDate.Text = Today
+                rtbNotes.Text = reader("Notes").ToString
+                lblDate.Text = reader("Date").ToString
                 Exit While
             End If
 
@@ -170,13 +170,13 @@ Public Class LN
             strDocument = strDocument & vbCrLf
             'Title
 
-            strDocument = strDocument & CStr(reader("Title")) & vbCrLf
+            strDocument = strDocument & reader("Title").ToString & vbCrLf
             'Notes
 
-            strDocument = strDocument & CStr(reader("Notes")) & vbCrLf
+            strDocument = strDocument & reader("Notes").ToString & vbCrLf
             'Date 
 
-            strDocument = strDocument & CStr(reader("Date")) & vbCrLf
+            strDocument = strDocument & reader("Date").ToString & vbCrLf
 
         End While
 
@@ -227,18 +227,18 @@ Public Class LN
             strDocument = strDocument & vbCrLf
             'Title
 
-            strDocument = strDocument & CStr(reader("Title")) & vbCrLf
+            strDocument = strDocument & reader("Title").ToString & vbCrLf
             'Notes
 
-            strDocument = strDocument & CStr(reader("Notes")) & vbCrLf
+            strDocument = strDocument & reader("Notes").ToString & vbCrLf
             'Date 
 
-            strDocument = strDocument & CStr(reader("Date")) & vbCrLf
+            strDocument = strDocument & reader("Date").ToString & vbCrLf
 
             'If note has been deleted then include this info
 
-            If CStr(reader("Delete")) = "Yes" Then
-                strDocument = strDocument & "Note Deleted and was originally added on " & CStr(reader("AddDate")) & vbCrLf
+            If reader("Delete").ToString = "Yes" Then
+                strDocument = strDocument & "Note Deleted and was originally added on " & reader("AddDate").ToString & vbCrLf
 
             End If
 
@@ -313,8 +313,7 @@ Public Class LN
     Dim pf As System.Drawing.Font
     Dim file As System.IO.TextReader
     ''' <summary>
-    ''' pages counts printed pages across every print job of this form instance and is not reset
-    ''' between jobs.
+    ''' pages counts the printed pages of one print job; beginprint resets it.
     ''' </summary>
     Dim pages As Integer = 0
 
@@ -340,9 +339,9 @@ Public Class LN
             e.PageSettings.Landscape = False
         End If
 
-        ' Lines per page is the margin height divided by the font's line height. For example, 900
-        ' / 16 = 56.25, and the loop then runs count 0 to 56, which is 57 lines.
-        lineheight = e.MarginBounds.Height / pf.GetHeight(e.Graphics)
+        ' Lines per page is the whole number of line heights in the margin height. For example,
+        ' 900 / 16 = 56.25 gives 56, and the loop then runs count 0 to 55, which is 56 lines.
+        lineheight = Int(e.MarginBounds.Height / pf.GetHeight(e.Graphics))
         While count < lineheight
             lline = file.ReadLine()
             If lline Is Nothing Then
@@ -355,9 +354,8 @@ Public Class LN
             count += 1
         End While
 
-        ' A non-Nothing last line means the page filled before the file ran out, so another
-        ' PrintPage call follows.
-        If lline IsNot Nothing Then
+        ' While the file still holds a line, another PrintPage call follows.
+        If file.Peek() <> -1 Then
             e.HasMorePages = True
         Else
             e.HasMorePages = False
@@ -372,6 +370,7 @@ Public Class LN
 
         mypagesettings = pd.DefaultPageSettings
         ' A new font is made for each job and disposed in endprint.
+        pages = 0
         pf = New Font("Times New Roman", 10)
 
     End Sub

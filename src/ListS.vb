@@ -94,14 +94,13 @@ Public Class ListS
             ' surgeries share a name, only the first row is ever shown.
             If CStr(dataReader.Item("Surgery")) = Me.lbName.SelectedItem.ToString Then
                 tbIllness.Text = dataReader.Item("Surgery")
-                tbDoctor.Text = dataReader.Item("Doctor")
+                tbDoctor.Text = dataReader.Item("Doctor").ToString
                 rtbNotes.Clear()
-                rtbNotes.Text = dataReader.Item("Notes")
-                tbSDoctor.Text = dataReader.Item("SecondDoctor")
-                tbTDoctor.Text = dataReader.Item("ThirdDoctor")
-                ' This shows today's date, not the record's Date column. The single-entry printout
-                ' therefore ends with today's date.
-                lblDate.Text = Today
+                rtbNotes.Text = dataReader.Item("Notes").ToString
+                tbSDoctor.Text = dataReader.Item("SecondDoctor").ToString
+                tbTDoctor.Text = dataReader.Item("ThirdDoctor").ToString
+                ' The record's Date column; the single-entry printout ends with it.
+                lblDate.Text = dataReader.Item("Date").ToString
                 Exit While
             End If
         End While
@@ -273,9 +272,8 @@ Public Class ListS
         Dim line As String = String.Empty
         Dim linesPerPage As Single = 0
 
-        ' The pages counter is a field that is only ever incremented and never reset, so it counts
-        ' pages across every print job since the form opened. Landscape is requested only when the
-        ' count reaches exactly 2.
+        ' The pages counter is reset by beginprint, so it counts the pages of this print job.
+        ' Landscape is requested only when the count reaches exactly 2.
         pages += 1
         If pages = 2 Then
             Try
@@ -286,10 +284,9 @@ Public Class ListS
         Else
             e.PageSettings.Landscape = False
         End If
-        ' This is the number of lines that fit inside the margins, and it may be fractional. For
-        ' example, a margin height of 900 with a line height of 15 gives 60 lines, so count runs
-        ' from 0 to 59.
-        linesPerPage = e.MarginBounds.Height / pf.GetHeight(e.Graphics)
+        ' This is the number of whole lines that fit inside the margins. For example, a margin
+        ' height of 900 with a line height of 15 gives 60 lines, so count runs from 0 to 59.
+        linesPerPage = Int(e.MarginBounds.Height / pf.GetHeight(e.Graphics))
 
         While count < linesPerPage
             ' The reader is shared across PrintPage calls, so each page continues from the line
@@ -306,9 +303,8 @@ Public Class ListS
 
         End While
 
-        ' A non-null last line means the page filled before the text ran out, so another page is
-        ' requested.
-        If (line Is Nothing = False) Then
+        ' Another page is requested only while the text still holds a line.
+        If file.Peek() <> -1 Then
             e.HasMorePages = True
         Else
             e.HasMorePages = False
@@ -325,6 +321,7 @@ Public Class ListS
         Dim pageSettings As PageSettings = pd.DefaultPageSettings
         ' pf exists only between BeginPrint and EndPrint. pageprint depends on it for the line
         ' height, and the Finally block disposes it again after Print returns.
+        pages = 0
         pf = New Font("Times New Roman", 10)
     End Sub
 

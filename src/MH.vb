@@ -74,8 +74,7 @@ Public Class MH
         Dim leftMargin As Single = e.MarginBounds.Left
         Dim topMargin As Single = e.MarginBounds.Top
         Dim strLine As String = String.Empty
-        ' pages is a form field, so the count carries over between print jobs; only page number 2
-        ' requests landscape.
+        ' beginprint resets pages for each print job; only page number 2 requests landscape.
         pages = pages + 1
         If pages = 2 Then
             Try
@@ -87,8 +86,8 @@ Public Class MH
             e.PageSettings.Landscape = False
         End If
         ' Lines that fit: for example, a 900-unit margin height with 16-unit lines gives 56.25, so
-        ' up to 57 lines are drawn.
-        linesPerPage = e.MarginBounds.Height / pf.GetHeight(e.Graphics)
+        ' 56 lines are drawn.
+        linesPerPage = Int(e.MarginBounds.Height / pf.GetHeight(e.Graphics))
         While count < linesPerPage
             strLine = file.ReadLine()
             If strLine Is Nothing Then
@@ -98,9 +97,8 @@ Public Class MH
             e.Graphics.DrawString(strLine, pf, Brushes.Black, leftMargin, yPos, New StringFormat())
             count += 1
         End While
-        ' A non-null last line means the page filled before the file ended, so another page is
-        ' requested.
-        If strLine IsNot Nothing Then
+        ' Another page is requested only while the file still holds a line.
+        If file.Peek() <> -1 Then
             e.HasMorePages = True
         Else
             e.HasMorePages = False
@@ -113,6 +111,7 @@ Public Class MH
         Dim ps As PageSettings = pd.DefaultPageSettings
         ' BeginPrint fires before the first PrintPage, so pf exists when pageprint measures line
         ' height.
+        pages = 0
         pf = New Font("Times New Roman", 10)
     End Sub
 
@@ -136,16 +135,16 @@ Public Class MH
                 strDocument = strDocument & "-"
             Next
             strDocument = strDocument & vbNewLine
-            strDocument = strDocument & CStr(Rdr("Medication")) & vbNewLine
-            strDocument = strDocument & CStr(Rdr("Dosage")) & vbNewLine
-            strDocument = strDocument & CStr(Rdr("Notes")) & vbNewLine
-            strDocument = strDocument & CStr(Rdr("Doctor")) & vbNewLine
-            strDocument = strDocument & CStr(Rdr("Pharmacy")) & vbNewLine
-            strDocument = strDocument & CStr(Rdr("Date")) & vbNewLine
+            strDocument = strDocument & Rdr("Medication").ToString & vbNewLine
+            strDocument = strDocument & Rdr("Dosage").ToString & vbNewLine
+            strDocument = strDocument & Rdr("Notes").ToString & vbNewLine
+            strDocument = strDocument & Rdr("Doctor").ToString & vbNewLine
+            strDocument = strDocument & Rdr("Pharmacy").ToString & vbNewLine
+            strDocument = strDocument & Rdr("Date").ToString & vbNewLine
             ' Deleted medications stay in the table with Delete set to "Yes" and are still listed,
             ' along with their original add date.
-            If CStr(Rdr("Delete")) = "Yes" Then
-                strDocument = strDocument & "Medication Deleted and was originally added on " & CStr(Rdr("AddDate")) & vbNewLine
+            If Rdr("Delete").ToString = "Yes" Then
+                strDocument = strDocument & "Medication Deleted and was originally added on " & Rdr("AddDate").ToString & vbNewLine
             End If
         End While
         Rdr.Close()

@@ -77,8 +77,7 @@ Public Class SurH
         Dim topMargin As Single = e.MarginBounds.Top
         Dim line As String = String.Empty
 
-        ' pages is never reset, so only the second page printed since the form loaded turns
-        ' landscape.
+        ' beginprint resets pages, so only the second page of each print job turns landscape.
         pages = pages + 1
         If pages = 2 Then
             Try
@@ -91,7 +90,7 @@ Public Class SurH
         End If
 
         'Calculate the number of lines per page
-        count = e.MarginBounds.Height / pf.GetHeight(e.Graphics)
+        count = Int(e.MarginBounds.Height / pf.GetHeight(e.Graphics))
 
         'Read each line of the file
         While x < count
@@ -110,9 +109,8 @@ Public Class SurH
             x = x + 1
         End While
 
-        ' line is Nothing only at end of file, so a page ending on the last line asks for one
-        ' more, empty page.
-        If Not line Is Nothing Then
+        ' Another page is asked for only while the file still holds a line.
+        If file.Peek() <> -1 Then
             e.HasMorePages = True
         Else
             e.HasMorePages = False
@@ -125,6 +123,7 @@ Public Class SurH
 
     Private Sub beginprint(ByVal sender As Object, ByVal e As Printing.PrintEventArgs)
         Dim ps As PageSettings = pd.DefaultPageSettings
+        pages = 0
         pf = New Font("Times New Roman", 10)
     End Sub
 
@@ -149,17 +148,16 @@ Public Class SurH
                 i = i + 1
             Loop Until i > 50
             strDocument = strDocument & vbCrLf
-            ' CStr throws on a DBNull field, so every column listed here needs a value in each
-            ' matching row.
-            strDocument = strDocument & CStr(Reader("Surgery")) & vbCrLf
-            strDocument = strDocument & CStr(Reader("Doctor")) & vbCrLf
-            strDocument = strDocument & CStr(Reader("Notes")) & vbCrLf
-            strDocument = strDocument & CStr(Reader("SecondDoctor")) & vbCrLf
-            strDocument = strDocument & CStr(Reader("ThirdDoctor")) & vbCrLf
-            strDocument = strDocument & CStr(Reader("Date")) & vbCrLf
+            ' An empty (DBNull) column gives an empty line.
+            strDocument = strDocument & Reader("Surgery").ToString & vbCrLf
+            strDocument = strDocument & Reader("Doctor").ToString & vbCrLf
+            strDocument = strDocument & Reader("Notes").ToString & vbCrLf
+            strDocument = strDocument & Reader("SecondDoctor").ToString & vbCrLf
+            strDocument = strDocument & Reader("ThirdDoctor").ToString & vbCrLf
+            strDocument = strDocument & Reader("Date").ToString & vbCrLf
             ' Deleted rows are still listed; only the exact text "Yes" adds the note.
-            If CStr(Reader("Delete")) = "Yes" Then
-                strDocument = strDocument & "Surgery Deleted and was originally added on " & CStr(Reader("AddDate")) & vbCrLf
+            If Reader("Delete").ToString = "Yes" Then
+                strDocument = strDocument & "Surgery Deleted and was originally added on " & Reader("AddDate").ToString & vbCrLf
             End If
         Loop
 

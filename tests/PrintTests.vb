@@ -3,19 +3,6 @@ Imports Doctor.My
 Public Class PrintTests
     Private Shared ReadOnly pdfFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
 
-    ''' <summary>Uses Ann and adds two of her records through the section's Add screen.</summary>
-    Private Shared Sub AddTwo(ByVal s As Session, ByVal add As String, ByVal keyBox As String, ByVal otherBox As String)
-        s.StartToMain()
-        s.UseMember("Ann")
-        Dim form As Form = Session.Open(Session.Box(MyProject.Forms.Main, add))
-        For Each record As String() In {New String() {"Alpha", "A-one"}, New String() {"Beta", "B-two"}}
-            Session.Box(form, keyBox).Text = record(0)
-            Session.Box(form, otherBox).Text = record(1)
-            DirectCast(Session.Box(form, "btnSubmit"), Button).PerformClick()
-        Next
-        form.Close()
-    End Sub
-
     ''' <summary>Clicks the print button and returns the text of the PDF the printer made of it.</summary>
     Private Shared Function Printed(ByVal button As Control) As String
         Dim before As String() = If(Directory.Exists(pdfFolder), Directory.GetFiles(pdfFolder), New String() {})
@@ -33,14 +20,15 @@ Public Class PrintTests
     End Function
 
     <Theory>
-    <InlineData("btnAD", "btnLD", "tbName", "tbPhone", "Doctor Lists")>
-    <InlineData("btnAM", "btnLM", "tbMed", "tbDosage", "Medication Lists")>
-    <InlineData("btnAI", "btnLI", "tbIllness", "tbDoctor", "Illness List")>
-    <InlineData("Button4", "Button2", "tbIllness", "tbDoctor", "Surgery List")>
-    <InlineData("btnAN", "btnLN", "tbTitle", "rtbNotes", "Notes List")>
-    Public Sub ListScreenPrintsPickedRecordAndAll(add As String, list As String, keyBox As String, otherBox As String, heading As String)
+    <InlineData("btnAD", "btnLD", "tbName", "tbPhone", "Doctor Lists", "Doctor", "Name")>
+    <InlineData("btnAM", "btnLM", "tbMed", "tbDosage", "Medication Lists", "Medication", "Medication")>
+    <InlineData("btnAI", "btnLI", "tbIllness", "tbDoctor", "Illness List", "Illness", "Illness")>
+    <InlineData("Button4", "Button2", "tbIllness", "tbDoctor", "Surgery List", "Surgery", "Surgery")>
+    <InlineData("btnAN", "btnLN", "tbTitle", "rtbNotes", "Notes List", "Notes", "Title")>
+    Public Sub ListScreenPrintsPickedRecordAndAll(add As String, list As String, keyBox As String, otherBox As String, heading As String,
+            table As String, keyColumn As String)
         Using s As New Session()
-            AddTwo(s, add, keyBox, otherBox)
+            s.AddTwo(add, keyBox, otherBox)
             Dim messages As Integer = s.Messages.Count
             Dim form As Form = Session.Open(Session.Box(MyProject.Forms.Main, list))
             Dim header As String = File.ReadAllText("Family.txt") & heading & "  " & CStr(Date.Today) & vbCrLf & vbCrLf
@@ -57,10 +45,13 @@ Public Class PrintTests
             Assert.Contains(heading, pdf)
             Assert.Contains("A-one", pdf)
 
+            ' A record saved with empty fields (NULL) prints with blank lines.
+            s.Query("INSERT INTO " & table & " (Family, " & keyColumn & ", [Delete]) SELECT Family, 'Empty', 'No' FROM " & table & " LIMIT 1")
             pdf = Printed(Session.Box(form, "btnPrintAll"))
             text = File.ReadAllText("Print.txt")
             Assert.StartsWith(header & New String("-"c, 51) & vbCrLf, text)
             Assert.Contains(vbCrLf & "Beta" & vbCrLf, text)
+            Assert.Contains(vbCrLf & "Empty" & vbCrLf & vbCrLf, text)
             Assert.Contains("A-one", text)
             Assert.Contains("B-two", text)
             Assert.Contains("A-one", pdf)
@@ -76,7 +67,7 @@ Public Class PrintTests
     <InlineData("Button4", "Button5", "tbIllness", "tbDoctor", "Surgery List")>
     Public Sub HistoryScreenPrintsTheHistoryShown(add As String, history As String, keyBox As String, otherBox As String, heading As String)
         Using s As New Session()
-            AddTwo(s, add, keyBox, otherBox)
+            s.AddTwo(add, keyBox, otherBox)
             Dim messages As Integer = s.Messages.Count
             Dim form As Form = Session.Open(Session.Box(MyProject.Forms.Main, history))
             Dim pdf As String = Printed(Session.Box(form, "btnPrint"))
@@ -94,7 +85,7 @@ Public Class PrintTests
     <Fact>
     Public Sub ListNotesPrintsHistoryWithDeletedNotes()
         Using s As New Session()
-            AddTwo(s, "btnAN", "tbTitle", "rtbNotes")
+            s.AddTwo("btnAN", "tbTitle", "rtbNotes")
             Dim form As Form = Session.Open(Session.Box(MyProject.Forms.Main, "btnDN"))
             DirectCast(Session.Box(form, "lbName"), ListBox).SelectedItem = "Alpha"
             DirectCast(Session.Box(form, "btnDelete"), Button).PerformClick()

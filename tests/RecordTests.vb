@@ -22,6 +22,14 @@ Public Class RecordTests
             fm.btnUse.PerformClick()
             Assert.Equal("Ann", File.ReadAllText("Family.txt").TrimEnd())
             Assert.Equal("Ann", MyProject.Forms.Main.lblFamily.Text)
+
+            ' On opening, the member in use is shown; a member saved with empty fields shows blanks.
+            fm.Close()
+            s.Query("INSERT INTO Family (Name) VALUES ('Cy')")
+            fm = Session.Open(MyProject.Forms.Main.btnFM)
+            Assert.Equal("2 Lane", fm.tbAdd.Text)
+            fm.lbName.SelectedItem = "Cy"
+            Assert.Equal("", fm.tbAdd.Text)
         End Using
     End Sub
 
@@ -101,6 +109,7 @@ Public Class RecordTests
             Assert.Equal({"Beta"}, listed.Items.Cast(Of Object).Select(Function(i) CStr(i)))
             listed.SelectedItem = "Beta"
             Assert.Equal("2", Session.Box(form, otherBox).Text)
+            Assert.Equal("then", Session.Box(form, "lblDate").Text)
             form.Close()
 
             If history IsNot Nothing Then
@@ -112,10 +121,69 @@ Public Class RecordTests
                 form.Close()
             End If
 
+            ' A record whose other fields were saved empty (NULL) shows them blank on every screen.
+            s.Query("INSERT INTO " & table & " (Family, " & keyColumn & ", [Delete]) SELECT Family, 'Empty', 'No' FROM " & table & " LIMIT 1")
+            For Each screen As String In {add, edit, delete, list}
+                form = Session.Open(Session.Box(main, screen))
+                DirectCast(Session.Box(form, "lbName"), ListBox).SelectedItem = "Empty"
+                Assert.Equal("Empty", Session.Box(form, keyBox).Text)
+                Assert.Equal("", Session.Box(form, otherBox).Text)
+                form.Close()
+            Next
+            If history IsNot Nothing Then
+                form = Session.Open(Session.Box(main, history))
+                Assert.Contains("Empty", Session.Box(form, "rtbNotes").Text)
+                form.Close()
+            End If
+
             ' Another member sees none of Ann's records.
             s.UseMember("Bob")
             form = Session.Open(Session.Box(main, add))
             Assert.Empty(DirectCast(Session.Box(form, "lbName"), ListBox).Items)
+        End Using
+    End Sub
+
+    <Theory>
+    <InlineData("btnAD", "btnED", "tbName", "tbPhone", "Doctor", "Name", "Phone", "Not editing just one doctor")>
+    <InlineData("btnAM", "btnEM", "tbMed", "tbDosage", "Medication", "Medication", "Dosage", "Not editing, just one of the same medication allowed")>
+    <InlineData("btnAI", "btnEI", "tbIllness", "tbDoctor", "Illness", "Illness", "Doctor", "Not editing, just one of the same illness allowed")>
+    <InlineData("Button4", "Button3", "tbIllness", "tbDoctor", "Surgery", "Surgery", "Doctor", "Not editing, just one unique name allowed")>
+    <InlineData("btnAN", "btnEN", "tbTitle", "rtbNotes", "Notes", "Title", "Notes", Nothing)>
+    Public Sub EditRenamesThePickedRecordOnly(add As String, edit As String, keyBox As String, otherBox As String,
+            table As String, keyColumn As String, otherColumn As String, taken As String)
+        Using s As New Session()
+            s.AddTwo(add, keyBox, otherBox)
+            Dim rows = Function() s.Query("SELECT " & keyColumn & ", " & otherColumn & " FROM " & table & " ORDER BY " & keyColumn).Select(Function(r) String.Join("|", r)).ToArray()
+            Dim form As Form = Session.Open(Session.Box(MyProject.Forms.Main, edit))
+            Dim listed = DirectCast(Session.Box(form, "lbName"), ListBox)
+            If taken IsNot Nothing Then
+                ' The picked record may not take the name of another one.
+                listed.SelectedItem = "Alpha"
+                Session.Box(form, keyBox).Text = "Beta"
+                Session.Box(form, otherBox).Text = "9"
+                DirectCast(Session.Box(form, "btnSubmit"), Button).PerformClick()
+                Assert.Equal(taken, s.Messages.Last())
+                Assert.Equal({"Alpha|A-one", "Beta|B-two"}, rows())
+            End If
+            listed.SelectedItem = "Alpha"
+            Session.Box(form, keyBox).Text = "Gamma"
+            Session.Box(form, otherBox).Text = "9"
+            DirectCast(Session.Box(form, "btnSubmit"), Button).PerformClick()
+            Assert.Equal({"Beta|B-two", "Gamma|9"}, rows())
+            Assert.Equal({"Gamma", "Beta"}, listed.Items.Cast(Of Object).Select(Function(i) CStr(i)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DeleteNoteMarksThePickedNote()
+        Using s As New Session()
+            s.AddTwo("btnAN", "tbTitle", "rtbNotes")
+            Dim dn As DN = Session.Open(MyProject.Forms.Main.btnDN)
+            dn.lbName.SelectedItem = "Alpha"
+            dn.tbTitle.Text = "Beta"
+            dn.btnDelete.PerformClick()
+            Assert.Equal({"Alpha|Yes", "Beta|No"}, s.Query("SELECT Title, [Delete] FROM Notes ORDER BY Title").Select(Function(r) String.Join("|", r)))
+            Assert.Equal({"Beta"}, dn.lbName.Items.Cast(Of Object).Select(Function(i) CStr(i)))
         End Using
     End Sub
 End Class

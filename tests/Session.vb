@@ -104,6 +104,19 @@ Friend Class Session
         fm.btnClose.PerformClick()
     End Sub
 
+    ''' <summary>Starts to Main, uses Ann and adds two of her records through the section's Add screen.</summary>
+    Public Sub AddTwo(ByVal add As String, ByVal keyBox As String, ByVal otherBox As String)
+        StartToMain()
+        UseMember("Ann")
+        Dim form As Form = Open(Box(MyProject.Forms.Main, add))
+        For Each record As String() In {New String() {"Alpha", "A-one"}, New String() {"Beta", "B-two"}}
+            Box(form, keyBox).Text = record(0)
+            Box(form, otherBox).Text = record(1)
+            DirectCast(Box(form, "btnSubmit"), Button).PerformClick()
+        Next
+        form.Close()
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         closer.Stop()
         For Each form As Form In Application.OpenForms.Cast(Of Form).ToList()
