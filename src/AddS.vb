@@ -3,7 +3,7 @@ Imports System.IO
 Public Class AddS
     Dim strCS As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=Doctor.mdb"
     Dim strFamily As String
-    Private Sub AI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub AddS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         tbIllness.Text = ""
         tbDoctor.Text = ""
         rtbNotes.Clear()

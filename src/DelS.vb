@@ -12,7 +12,7 @@ Public Class DelS
      "Data Source=Doctor.mdb"
     Dim strFamily As String
 
-    Private Sub DI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub DelS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         tbIllness.Text = ""
         tbDoctor.Text = ""
         rtbNotes.Clear()

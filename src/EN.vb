@@ -8,7 +8,7 @@ Public Class EN
     ''' Holds the whole text of Family.txt; the value "none" means no family member is defined.
     ''' </summary>
     Private strFamily As String
-    Private Sub ED_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub EN_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         tbTitle.Text = ""
         rtbNotes.Clear()
         lblDate.Text = Today

@@ -11,7 +11,7 @@ Public Class EditS
     Dim strCS As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=Doctor.mdb"
     Dim strFamily As String
 
-    Private Sub EI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub EditS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         tbIllness.Text = ""
         tbDoctor.Text = ""
         rtbNotes.Clear()

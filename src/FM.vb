@@ -12,7 +12,7 @@ Public Class FM
    ''' <summary>
    ''' Fills the list with every member and shows the details of the member saved as in use.
    ''' </summary>
-   Private Sub AD_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+   Private Sub FM_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
       getstrFamily()
 

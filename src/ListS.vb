@@ -14,7 +14,7 @@ Public Class ListS
     Private file As TextReader
     Private pages As Integer = 0
 
-    Private Sub LI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ListS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '
         tbIllness.Text = ""
         tbDoctor.Text = ""

@@ -11,7 +11,7 @@ Public Class SurH
     Dim file As TextReader
     Dim pages As Integer = 0
 
-    Private Sub IH_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub SurH_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         rtbNotes.Clear()
         getstrFamily()
         makemultidocument()
