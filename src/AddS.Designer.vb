@@ -32,7 +32,7 @@ Partial Class AddS
         Me.Label4 = New System.Windows.Forms.Label()
         Me.tbDoctor = New System.Windows.Forms.TextBox()
         Me.Label3 = New System.Windows.Forms.Label()
-        Me.tbIllness = New System.Windows.Forms.TextBox()
+        Me.tbSurgery = New System.Windows.Forms.TextBox()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.lbName = New System.Windows.Forms.ListBox()
         Me.Label1 = New System.Windows.Forms.Label()
@@ -157,12 +157,12 @@ Partial Class AddS
         Me.Label3.TabIndex = 54
         Me.Label3.Text = "Main Doctor"
         '
-        'tbIllness
+        'tbSurgery
         '
-        Me.tbIllness.Location = New System.Drawing.Point(317, 83)
-        Me.tbIllness.Name = "tbIllness"
-        Me.tbIllness.Size = New System.Drawing.Size(204, 20)
-        Me.tbIllness.TabIndex = 53
+        Me.tbSurgery.Location = New System.Drawing.Point(317, 83)
+        Me.tbSurgery.Name = "tbSurgery"
+        Me.tbSurgery.Size = New System.Drawing.Size(204, 20)
+        Me.tbSurgery.TabIndex = 53
         '
         'Label2
         '
@@ -212,7 +212,7 @@ Partial Class AddS
         Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.tbDoctor)
         Me.Controls.Add(Me.Label3)
-        Me.Controls.Add(Me.tbIllness)
+        Me.Controls.Add(Me.tbSurgery)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.lbName)
         Me.Controls.Add(Me.Label1)
@@ -235,7 +235,7 @@ Partial Class AddS
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents tbDoctor As System.Windows.Forms.TextBox
     Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents tbIllness As System.Windows.Forms.TextBox
+    Friend WithEvents tbSurgery As System.Windows.Forms.TextBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents lbName As System.Windows.Forms.ListBox
     Friend WithEvents Label1 As System.Windows.Forms.Label

@@ -4,7 +4,7 @@ Public Class AddS
     Dim strCS As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=Doctor.mdb"
     Dim strFamily As String
     Private Sub AddS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        tbIllness.Text = ""
+        tbSurgery.Text = ""
         tbDoctor.Text = ""
         rtbNotes.Clear()
         tbSDoctor.Text = ""
@@ -55,7 +55,7 @@ Public Class AddS
             ' Rows are matched by name and the first match wins, which relies on names being
             ' unique per family.
             If CStr(MyReader("Surgery")) = lbName.SelectedItem.ToString Then
-                tbIllness.Text = MyReader("Surgery")
+                tbSurgery.Text = MyReader("Surgery")
                 tbDoctor.Text = MyReader("Doctor").ToString
                 rtbNotes.Clear()
                 rtbNotes.Text = MyReader("Notes").ToString
@@ -82,7 +82,7 @@ Public Class AddS
         ' Duplicate names are checked only against this family's non-deleted surgeries already in
         ' the list, by exact string match and before anything is written.
         For i As Integer = 0 To lbName.Items.Count - 1
-            If CStr(lbName.Items(i)) = tbIllness.Text Then
+            If CStr(lbName.Items(i)) = tbSurgery.Text Then
                 MsgBox("Surgery name already exists. Change the name so it is unique")
                 MyConn.Close()
                 Exit Sub
@@ -95,7 +95,7 @@ Public Class AddS
 
         MyCommand = New OleDbCommand(strSQL, MyConn)
         MyCommand.Parameters.AddWithValue("@Family", strFamily)
-        MyCommand.Parameters.AddWithValue("@Surgery", tbIllness.Text)
+        MyCommand.Parameters.AddWithValue("@Surgery", tbSurgery.Text)
         MyCommand.Parameters.AddWithValue("@Doctor", tbDoctor.Text)
         MyCommand.Parameters.AddWithValue("@Notes", rtbNotes.Text)
         MyCommand.Parameters.AddWithValue("@SecondDoctor", tbSDoctor.Text)
@@ -105,8 +105,8 @@ Public Class AddS
         intReturn = MyCommand.ExecuteNonQuery()
 
         ' Adding the new name to the list makes later submits reject it as a duplicate too.
-        lbName.Items.Add(tbIllness.Text)
-        tbIllness.Text = ""
+        lbName.Items.Add(tbSurgery.Text)
+        tbSurgery.Text = ""
         tbDoctor.Text = ""
         rtbNotes.Clear()
         tbSDoctor.Text = ""
@@ -116,7 +116,7 @@ Public Class AddS
     End Sub
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
-        tbIllness.Text = ""
+        tbSurgery.Text = ""
         tbDoctor.Text = ""
         rtbNotes.Clear()
         tbSDoctor.Text = ""

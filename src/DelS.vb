@@ -13,7 +13,7 @@ Public Class DelS
     Dim strFamily As String
 
     Private Sub DelS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        tbIllness.Text = ""
+        tbSurgery.Text = ""
         tbDoctor.Text = ""
         rtbNotes.Clear()
         tbSDoctor.Text = ""
@@ -69,7 +69,7 @@ Public Class DelS
 
             Do While dr.Read
                 If CStr(dr("Surgery")) = lbName.SelectedItem.ToString() Then
-                    tbIllness.Text = dr("Surgery")
+                    tbSurgery.Text = dr("Surgery")
                     tbDoctor.Text = dr("Doctor").ToString
                     rtbNotes.Clear()
                     rtbNotes.Text = dr("Notes").ToString
@@ -112,7 +112,7 @@ Public Class DelS
 
         cmd = New OleDbCommand(strSQL, cn)
         cmd.Parameters.AddWithValue("@Family", strFamily)
-        cmd.Parameters.AddWithValue("@Surgery", tbIllness.Text)
+        cmd.Parameters.AddWithValue("@Surgery", tbSurgery.Text)
         cmd.Parameters.AddWithValue("@Doctor", tbDoctor.Text)
         cmd.Parameters.AddWithValue("@Notes", rtbNotes.Text)
         cmd.Parameters.AddWithValue("@SecondDoctor", tbSDoctor.Text)
@@ -120,18 +120,18 @@ Public Class DelS
         ' The date is stored as text in the current culture's format.
         cmd.Parameters.AddWithValue("@Date", CStr(Today))
         cmd.Parameters.AddWithValue("@WhereFamily", strFamily)
-        cmd.Parameters.AddWithValue("@WhereSurgery", tbIllness.Text)
+        cmd.Parameters.AddWithValue("@WhereSurgery", tbSurgery.Text)
         iReturn = cmd.ExecuteNonQuery
 
         ' Only the first list entry with this name is removed.
         For i = 0 To lbName.Items.Count - 1
-            If CStr(lbName.Items(i)) = tbIllness.Text Then
+            If CStr(lbName.Items(i)) = tbSurgery.Text Then
                 lbName.Items.RemoveAt(i)
                 Exit For
             End If
         Next
 
-        tbIllness.Text = ""
+        tbSurgery.Text = ""
         tbDoctor.Text = ""
         rtbNotes.Clear()
         tbSDoctor.Text = ""

@@ -12,7 +12,7 @@ Public Class EditS
     Dim strFamily As String
 
     Private Sub EditS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        tbIllness.Text = ""
+        tbSurgery.Text = ""
         tbDoctor.Text = ""
         rtbNotes.Clear()
         tbSDoctor.Text = ""
@@ -71,7 +71,7 @@ Public Class EditS
             ' Rows are matched by surgery name within the family; the first match fills the fields
             ' and ends the loop.
             If CStr(MyReader("Surgery")) = lbName.SelectedItem.ToString() Then
-                tbIllness.Text = MyReader("Surgery")
+                tbSurgery.Text = MyReader("Surgery")
                 tbDoctor.Text = MyReader("Doctor").ToString
                 rtbNotes.Clear()
                 rtbNotes.Text = MyReader("Notes").ToString
@@ -97,7 +97,7 @@ Public Class EditS
 
         Dim counter As Integer = 0
         For index As Integer = counter To lbName.Items.Count - 1 Step 1
-            If CStr(lbName.Items(index)) = tbIllness.Text OrElse index = lbName.SelectedIndex Then
+            If CStr(lbName.Items(index)) = tbSurgery.Text OrElse index = lbName.SelectedIndex Then
                 NumberEqual = NumberEqual + 1
             End If
         Next
@@ -118,7 +118,7 @@ Public Class EditS
         strQuery = "UPDATE [Surgery] SET [Family] = ?, [Surgery] = ?, [Doctor] = ?, [Notes] = ?, [SecondDoctor] = ?, [ThirdDoctor] = ?, [Date] = ? WHERE Family = ? AND Surgery = ? AND Delete = 'No'"
         MyCommand = New OleDbCommand(strQuery, MyConnection)
         MyCommand.Parameters.AddWithValue("?", strFamily)
-        MyCommand.Parameters.AddWithValue("?", tbIllness.Text)
+        MyCommand.Parameters.AddWithValue("?", tbSurgery.Text)
         MyCommand.Parameters.AddWithValue("?", tbDoctor.Text)
         MyCommand.Parameters.AddWithValue("?", rtbNotes.Text)
         MyCommand.Parameters.AddWithValue("?", tbSDoctor.Text)
@@ -126,11 +126,11 @@ Public Class EditS
         ' Stored as text in the current culture's short date format.
         MyCommand.Parameters.AddWithValue("?", CStr(Today()))
         MyCommand.Parameters.AddWithValue("?", strFamily)
-        MyCommand.Parameters.AddWithValue("?", If(lbName.SelectedIndex < 0, tbIllness.Text, lbName.SelectedItem))
+        MyCommand.Parameters.AddWithValue("?", If(lbName.SelectedIndex < 0, tbSurgery.Text, lbName.SelectedItem))
         MyNumber = MyCommand.ExecuteNonQuery()
-        If lbName.SelectedIndex >= 0 Then lbName.Items(lbName.SelectedIndex) = tbIllness.Text
+        If lbName.SelectedIndex >= 0 Then lbName.Items(lbName.SelectedIndex) = tbSurgery.Text
 
-        tbIllness.Text = ""
+        tbSurgery.Text = ""
         tbDoctor.Text = ""
         rtbNotes.Clear()
         tbSDoctor.Text = ""

@@ -16,7 +16,7 @@ Public Class ListS
 
     Private Sub ListS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '
-        tbIllness.Text = ""
+        tbSurgery.Text = ""
         tbDoctor.Text = ""
         rtbNotes.Clear()
         tbSDoctor.Text = ""
@@ -93,7 +93,7 @@ Public Class ListS
             ' All of the member's rows are scanned again and matched by surgery name, so when two
             ' surgeries share a name, only the first row is ever shown.
             If CStr(dataReader.Item("Surgery")) = Me.lbName.SelectedItem.ToString Then
-                tbIllness.Text = dataReader.Item("Surgery")
+                tbSurgery.Text = dataReader.Item("Surgery")
                 tbDoctor.Text = dataReader.Item("Doctor").ToString
                 rtbNotes.Clear()
                 rtbNotes.Text = dataReader.Item("Notes").ToString
@@ -134,7 +134,7 @@ Public Class ListS
         Next
         strDocument = strDocument & vbCrLf
         '
-        txtResult = tbIllness.Text
+        txtResult = tbSurgery.Text
         strDocument = strDocument & txtResult & vbCrLf
         '
         txtResult = tbDoctor.Text
@@ -221,7 +221,7 @@ Public Class ListS
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
 
         ' Set up a header
-        If Me.tbIllness.Text = "" Then Exit Sub
+        If Me.tbSurgery.Text = "" Then Exit Sub
         Call makesingledocument()
         '
         'store the contents of the intermediate file into the file to be printed

@@ -23,7 +23,7 @@ Public Class PrintTests
     <InlineData("btnAD", "btnLD", "tbName", "tbPhone", "Doctor Lists", "Doctor", "Name")>
     <InlineData("btnAM", "btnLM", "tbMed", "tbDosage", "Medication Lists", "Medication", "Medication")>
     <InlineData("btnAI", "btnLI", "tbIllness", "tbDoctor", "Illness List", "Illness", "Illness")>
-    <InlineData("Button4", "Button2", "tbIllness", "tbDoctor", "Surgery List", "Surgery", "Surgery")>
+    <InlineData("Button4", "Button2", "tbSurgery", "tbDoctor", "Surgery List", "Surgery", "Surgery")>
     <InlineData("btnAN", "btnLN", "tbTitle", "rtbNotes", "Notes List", "Notes", "Title")>
     Public Sub ListScreenPrintsPickedRecordAndAll(add As String, list As String, keyBox As String, otherBox As String, heading As String,
             table As String, keyColumn As String)
@@ -64,7 +64,7 @@ Public Class PrintTests
     <InlineData("btnAD", "btnDH", "tbName", "tbPhone", "Doctors List")>
     <InlineData("btnAM", "btnMH", "tbMed", "tbDosage", "Medication List")>
     <InlineData("btnAI", "btnIH", "tbIllness", "tbDoctor", "Illness List")>
-    <InlineData("Button4", "Button5", "tbIllness", "tbDoctor", "Surgery List")>
+    <InlineData("Button4", "Button5", "tbSurgery", "tbDoctor", "Surgery List")>
     Public Sub HistoryScreenPrintsTheHistoryShown(add As String, history As String, keyBox As String, otherBox As String, heading As String)
         Using s As New Session()
             s.AddTwo(add, keyBox, otherBox)

@@ -55,7 +55,7 @@ Public Class RecordTests
         "Medication already exists", "Not editing, just one of the same medication allowed", "Medication Deleted and was originally added on")>
     <InlineData("btnAI", "btnEI", "btnDI", "btnLI", "btnIH", "tbIllness", "tbDoctor", "Illness", "Illness", "Doctor",
         "Illness already exists", "Not editing, just one of the same illness allowed", "Illness Deleted and was originally added on")>
-    <InlineData("Button4", "Button3", "Button1", "Button2", "Button5", "tbIllness", "tbDoctor", "Surgery", "Surgery", "Doctor",
+    <InlineData("Button4", "Button3", "Button1", "Button2", "Button5", "tbSurgery", "tbDoctor", "Surgery", "Surgery", "Doctor",
         "Surgery name already exists", "Not editing, just one unique name allowed", "Surgery Deleted and was originally added on")>
     <InlineData("btnAN", "btnEN", "btnDN", "btnLN", Nothing, "tbTitle", "rtbNotes", "Notes", "Title", "Notes",
         "Note already exists", Nothing, Nothing)>
@@ -147,7 +147,7 @@ Public Class RecordTests
     <InlineData("btnAD", "btnED", "tbName", "tbPhone", "Doctor", "Name", "Phone", "Not editing just one doctor")>
     <InlineData("btnAM", "btnEM", "tbMed", "tbDosage", "Medication", "Medication", "Dosage", "Not editing, just one of the same medication allowed")>
     <InlineData("btnAI", "btnEI", "tbIllness", "tbDoctor", "Illness", "Illness", "Doctor", "Not editing, just one of the same illness allowed")>
-    <InlineData("Button4", "Button3", "tbIllness", "tbDoctor", "Surgery", "Surgery", "Doctor", "Not editing, just one unique name allowed")>
+    <InlineData("Button4", "Button3", "tbSurgery", "tbDoctor", "Surgery", "Surgery", "Doctor", "Not editing, just one unique name allowed")>
     <InlineData("btnAN", "btnEN", "tbTitle", "rtbNotes", "Notes", "Title", "Notes", Nothing)>
     Public Sub EditRenamesThePickedRecordOnly(add As String, edit As String, keyBox As String, otherBox As String,
             table As String, keyColumn As String, otherColumn As String, taken As String)
