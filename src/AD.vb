@@ -59,14 +59,14 @@ Public Class AD
 
     Private Sub getstrFamily()
         'open the family file for reading
-        Dim fileGross As New IO.FileStream("Family.txt", IO.FileMode.Open, IO.FileAccess.Read)
+        Dim fsFamily As New IO.FileStream("Family.txt", IO.FileMode.Open, IO.FileAccess.Read)
         ' The whole file becomes the family name, so a trailing line break stays in it and must
         ' match exactly in the "none" check and the Family queries.
-        Dim fileBow As New IO.StreamReader(fileGross)
+        Dim srFamily As New IO.StreamReader(fsFamily)
 
         'read the family name
-        strFamily = fileBow.ReadToEnd
-        fileBow.Close()
+        strFamily = srFamily.ReadToEnd
+        srFamily.Close()
 
     End Sub
 
@@ -111,12 +111,12 @@ Public Class AD
         cnn = New OleDbConnection(strCS)
         cnn.Open()
 
-        Dim added As Integer
+        Dim i As Integer
         ' Exact text match against the names already listed for this family, checked before any
         ' insert.
-        For added = 0 To lbName.Items.Count - 1
+        For i = 0 To lbName.Items.Count - 1
             'check if new name alredy exists
-            If lbName.Items(added) = tbName.Text Then
+            If lbName.Items(i) = tbName.Text Then
                 MsgBox("Doctor already exists. Change the name or edit the information")
                 cnn.Close()
                 Exit Sub
@@ -125,11 +125,11 @@ Public Class AD
 
 
         'add the doctor's info to the family's Access holder
-        Dim strName As String
+        Dim strSQL As String
         ' No column list, so values must follow the table's column order; the literal 'No' fills
         ' the slot the queries filter on as Delete.
-        strName = "INSERT INTO Doctor VALUES (?, ?, ?, ?, ?, ?, ?, 'No', ?)"
-        cmd = New OleDbCommand(strName, cnn)
+        strSQL = "INSERT INTO Doctor VALUES (?, ?, ?, ?, ?, ?, ?, 'No', ?)"
+        cmd = New OleDbCommand(strSQL, cnn)
         ' OleDb binds ? by position, not by name, so these must stay in this order.
         cmd.Parameters.AddWithValue("@Family", strFamily)
         cmd.Parameters.AddWithValue("@Name", tbName.Text)

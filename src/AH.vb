@@ -62,13 +62,13 @@ Public Class AH
         Me.Focus()
     End Sub
     Private Sub pageprint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
-        Dim printAreaHeight As Single = 0
-        Dim printAreaWidth, topMargin As Single
+        Dim linesPerPage As Single = 0
+        Dim leftMargin, topMargin As Single
         Dim yPos As Single = 0
         Dim index As Integer = 0
         Dim printLine As String
 
-        printAreaWidth = e.MarginBounds.Left
+        leftMargin = e.MarginBounds.Left
         topMargin = e.MarginBounds.Top
         printLine = String.Empty
 
@@ -85,12 +85,12 @@ Public Class AH
         End If
 
         ' Lines per page: the whole lines in the margin height, e.g. 900 / 15.3 gives 58.
-        printAreaHeight = Int(e.MarginBounds.Height / pf.GetHeight(e.Graphics))
-        While index < printAreaHeight
+        linesPerPage = Int(e.MarginBounds.Height / pf.GetHeight(e.Graphics))
+        While index < linesPerPage
             printLine = file.ReadLine
             If printLine Is Nothing Then Exit While
             yPos = topMargin + (index * pf.GetHeight(e.Graphics))
-            e.Graphics.DrawString(printLine, pf, Brushes.Black, printAreaWidth, yPos, New StringFormat())
+            e.Graphics.DrawString(printLine, pf, Brushes.Black, leftMargin, yPos, New StringFormat())
             index += 1
         End While
         ' Another page is requested only while the file still holds a line.
@@ -126,27 +126,27 @@ Public Class AH
         ' the name.
         cmdADO.Parameters.AddWithValue("Family", strFamily)
         'use DataReader to extract data
-        Dim _recordList As OleDb.OleDbDataReader = cmdADO.ExecuteReader()
+        Dim drADO As OleDb.OleDbDataReader = cmdADO.ExecuteReader()
         Dim i As Integer
-        While _recordList.Read()
+        While drADO.Read()
             ' Runs 0 to 50 inclusive, giving a 51-dash separator.
             For i = 0 To 50
                 strDocument += "-"
             Next
             strDocument += vbNewLine
             ' An empty (DBNull) column gives an empty line.
-            strDocument += _recordList("Doctor").ToString & vbNewLine
-            strDocument += _recordList("Address").ToString & vbNewLine
-            strDocument += _recordList("Date").ToString & vbNewLine
-            strDocument += _recordList("Time").ToString & vbNewLine
-            strDocument += _recordList("Phone").ToString & vbNewLine
-            strDocument += _recordList("Reason").ToString & vbNewLine
-            strDocument += _recordList("DateAdded").ToString & vbNewLine
-            If _recordList("Delete").ToString = "Yes" Then
-                strDocument += "Appointment Deleted and was originally added on " & _recordList("AddDate").ToString & vbNewLine
+            strDocument += drADO("Doctor").ToString & vbNewLine
+            strDocument += drADO("Address").ToString & vbNewLine
+            strDocument += drADO("Date").ToString & vbNewLine
+            strDocument += drADO("Time").ToString & vbNewLine
+            strDocument += drADO("Phone").ToString & vbNewLine
+            strDocument += drADO("Reason").ToString & vbNewLine
+            strDocument += drADO("DateAdded").ToString & vbNewLine
+            If drADO("Delete").ToString = "Yes" Then
+                strDocument += "Appointment Deleted and was originally added on " & drADO("AddDate").ToString & vbNewLine
             End If
         End While
-        _recordList.Close()
+        drADO.Close()
         cnADO.Close()
         For i = 0 To 50
             strDocument += "-"

@@ -50,17 +50,17 @@ Public Class AM
             objCommand.Parameters.AddWithValue("@Family", strFamily)
 
             ' Creates a OleDbDataReader object
-            Dim dr3 As OleDbDataReader
+            Dim dr As OleDbDataReader
 
             ' Assigns the DataReader object with a DataFromCommand.
-            dr3 = objCommand.ExecuteReader()
+            dr = objCommand.ExecuteReader()
 
             ' Reads the record in the DataReader.
-            Do While dr3.Read()
-                lbName.Items.Add(dr3("Medication"))
+            Do While dr.Read()
+                lbName.Items.Add(dr("Medication"))
             Loop
             ' Closes the reader
-            dr3.Close()
+            dr.Close()
 
             objConnection.Close()
         End If
@@ -89,28 +89,28 @@ Public Class AM
         objCommand.Parameters.AddWithValue("@Family", strFamily)
 
         ' Creates a OleDbDataReader object
-        Dim dr3 As OleDbDataReader
+        Dim dr As OleDbDataReader
 
         ' Assigns the DataReader object with a DataFromCommand.
-        dr3 = objCommand.ExecuteReader()
+        dr = objCommand.ExecuteReader()
 
         ' Reads the record in the DataReader.
-        Do While dr3.Read()
+        Do While dr.Read()
             ' Rows are scanned in reader order, and only the first row whose name matches the
             ' selected item fills the fields.
-            If CStr(dr3("Medication")) = lbName.SelectedItem.ToString() Then
-                tbMed.Text = dr3("Medication")
-                tbDosage.Text = dr3("Dosage").ToString
+            If CStr(dr("Medication")) = lbName.SelectedItem.ToString() Then
+                tbMed.Text = dr("Medication")
+                tbDosage.Text = dr("Dosage").ToString
                 rtbNotes.Clear()
-                rtbNotes.Text = dr3("Notes").ToString
-                tbDoctor.Text = dr3("Doctor").ToString
-                tbPharmacy.Text = dr3("Pharmacy").ToString
-                lblDate.Text = dr3("Date").ToString
+                rtbNotes.Text = dr("Notes").ToString
+                tbDoctor.Text = dr("Doctor").ToString
+                tbPharmacy.Text = dr("Pharmacy").ToString
+                lblDate.Text = dr("Date").ToString
                 Exit Do
             End If
         Loop
         ' Closes the reader
-        dr3.Close()
+        dr.Close()
 
         objConnection.Close()
     End Sub

@@ -24,16 +24,16 @@ Public Class DD
             Exit Sub
         End If
 
-        Dim objcom1 As OleDbCommand
+        Dim objcom As OleDbCommand
         Dim objcn As New OleDbConnection(strCS)
         Dim objdatareader As OleDbDataReader
 
         objcn.Open()
 
-        objcom1 = New OleDbCommand("SELECT Name FROM Doctor WHERE Family=? AND Delete='No'", objcn)
-        objcom1.Parameters.AddWithValue("@Family", strFamily)
+        objcom = New OleDbCommand("SELECT Name FROM Doctor WHERE Family=? AND Delete='No'", objcn)
+        objcom.Parameters.AddWithValue("@Family", strFamily)
 
-        objdatareader = objcom1.ExecuteReader()
+        objdatareader = objcom.ExecuteReader()
 
         While objdatareader.Read()
             lbName.Items.Add(objdatareader("Name"))
@@ -48,10 +48,10 @@ Public Class DD
     Private Sub getstrFamily()
         ' The file is opened relative to the working directory, and a missing file throws here.
         Dim fs As New FileStream("Family.txt", FileMode.Open, FileAccess.Read)
-        Dim _textIn As New StreamReader(fs)
-        strFamily = _textIn.ReadToEnd
+        Dim sr As New StreamReader(fs)
+        strFamily = sr.ReadToEnd
 
-        _textIn.Close()
+        sr.Close()
 
     End Sub
 
@@ -61,7 +61,7 @@ Public Class DD
             Exit Sub
         End If
 
-        Dim objcom1 As OleDbCommand
+        Dim objcom As OleDbCommand
         Dim objcn As New OleDbConnection(strCS)
         Dim objdatareader As OleDbDataReader
 
@@ -69,10 +69,10 @@ Public Class DD
 
         objcn.Open()
 
-        objcom1 = New OleDbCommand("SELECT * FROM Doctor WHERE Family=? AND Delete = 'No'", objcn)
-        objcom1.Parameters.AddWithValue("@Family", strFamily)
+        objcom = New OleDbCommand("SELECT * FROM Doctor WHERE Family=? AND Delete = 'No'", objcn)
+        objcom.Parameters.AddWithValue("@Family", strFamily)
 
-        objdatareader = objcom1.ExecuteReader()
+        objdatareader = objcom.ExecuteReader()
 
         ' Rows are matched by name here rather than in SQL, and the first match wins, so duplicate
         ' names always show the first row.

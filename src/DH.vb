@@ -18,8 +18,8 @@ Public Class DH
     Private Sub getstrFamily()
 
         ' Family.txt must exist in the working directory, since FileMode.Open throws otherwise.
-        Dim dfF As FileStream = New FileStream("Family.txt", FileMode.Open, FileAccess.Read)
-        Dim streamReader As StreamReader = New StreamReader(dfF)
+        Dim fs As FileStream = New FileStream("Family.txt", FileMode.Open, FileAccess.Read)
+        Dim streamReader As StreamReader = New StreamReader(fs)
 
         strFamily = streamReader.ReadToEnd
 
@@ -139,7 +139,7 @@ Public Class DH
 
     Private Sub beginprint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
 
-        Dim da As System.Drawing.Printing.PageSettings = pd.DefaultPageSettings
+        Dim ps As System.Drawing.Printing.PageSettings = pd.DefaultPageSettings
         ' BeginPrint runs before any PrintPage, so pageprint can rely on pf being set.
         pages = 0
         pf = New System.Drawing.Font("Times New Roman", 10)

@@ -42,8 +42,8 @@ Public Class DI
         conn.Close()
     End Sub
     Private Sub getstrFamily()
-        Dim intryFamily As New FileStream("Family.txt", FileMode.Open, FileAccess.Read)
-        Dim infilereader As New StreamReader(intryFamily)
+        Dim fsFamily As New FileStream("Family.txt", FileMode.Open, FileAccess.Read)
+        Dim infilereader As New StreamReader(fsFamily)
         ' The whole file, including any trailing line break, becomes the family key used in every
         ' query.
         strFamily = infilereader.ReadToEnd()

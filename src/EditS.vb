@@ -44,16 +44,16 @@ Public Class EditS
     End Sub
 
     Private Sub getstrFamily()
-        Dim strFile As FileStream
-        Dim strR As StreamReader
+        Dim fsFamily As FileStream
+        Dim srFamily As StreamReader
 
-        strFile = New FileStream("Family.txt", FileMode.Open, FileAccess.Read)
-        strR = New StreamReader(strFile)
+        fsFamily = New FileStream("Family.txt", FileMode.Open, FileAccess.Read)
+        srFamily = New StreamReader(fsFamily)
         ' The whole file content becomes the family key, compared exactly with "none" and used in
         ' every query.
-        strFamily = strR.ReadToEnd
+        strFamily = srFamily.ReadToEnd
 
-        strR.Close()
+        srFamily.Close()
     End Sub
 
     Private Sub lbName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbName.SelectedIndexChanged

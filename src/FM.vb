@@ -18,11 +18,11 @@ Public Class FM
 
       Dim Cmd As OleDbCommand
       Dim Rdr As OleDbDataReader
-      Dim Cnt As OleDbConnection
+      Dim Cnn As OleDbConnection
 
-      Cnt = New OleDbConnection(strCS)
-      Cnt.Open()
-      Cmd = New OleDbCommand("SELECT * FROM Family", Cnt)
+      Cnn = New OleDbConnection(strCS)
+      Cnn.Open()
+      Cmd = New OleDbCommand("SELECT * FROM Family", Cnn)
       Rdr = Cmd.ExecuteReader
 
       Do While Rdr.Read
@@ -39,7 +39,7 @@ Public Class FM
          End If
       Loop
       Rdr.Close()
-      Cnt.Close()
+      Cnn.Close()
 
    End Sub
 
@@ -59,11 +59,11 @@ Public Class FM
 
       Dim Cmd As OleDbCommand
       Dim Rdr As OleDbDataReader
-      Dim Cnt As OleDbConnection
+      Dim Cnn As OleDbConnection
 
-      Cnt = New OleDbConnection(strCS)
-      Cnt.Open()
-      Cmd = New OleDbCommand("SELECT * FROM Family", Cnt)
+      Cnn = New OleDbConnection(strCS)
+      Cnn.Open()
+      Cmd = New OleDbCommand("SELECT * FROM Family", Cnn)
       Rdr = Cmd.ExecuteReader
 
       Do While Rdr.Read
@@ -81,7 +81,7 @@ Public Class FM
       Loop
 
       Rdr.Close()
-      Cnt.Close()
+      Cnn.Close()
 
    End Sub
    Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
@@ -90,14 +90,14 @@ Public Class FM
       Dim Cmd As OleDbCommand
       Dim strSQLcmd As String
       Dim rowsaffected As Integer
-      Dim Cnt As OleDbConnection
+      Dim Cnn As OleDbConnection
 
 
-      Cnt = New OleDbConnection(strCS)
-      Cnt.Open()
+      Cnn = New OleDbConnection(strCS)
+      Cnn.Open()
       ' An empty name saves nothing.
       If tbName.Text = "" Then
-         Cnt.Close()
+         Cnn.Close()
          Exit Sub
       End If
       ' Name is the key: a name already in the list is updated, any other name is inserted.
@@ -106,7 +106,7 @@ Public Class FM
             ' OLE DB ignores the "?" names and binds by position, so the values must be added in
             ' placeholder order, with the last one as the WHERE key.
             strSQLcmd = "UPDATE [Family] SET [Name] = ?, [Address] = ?, [HomePhone] = ?, [WorkPhone] = ?, [Health] = ?, [Insurance] = ?, [InsurancePhone] = ? WHERE [Name] = ?"
-            Cmd = New OleDbCommand(strSQLcmd, Cnt)
+            Cmd = New OleDbCommand(strSQLcmd, Cnn)
             Cmd.Parameters.AddWithValue("?", tbName.Text)
             Cmd.Parameters.AddWithValue("?", tbAdd.Text)
             Cmd.Parameters.AddWithValue("?", tbPhone.Text)
@@ -123,7 +123,7 @@ Public Class FM
             tbHN.Text = ""
             tbIns.Text = ""
             tbInsPhone.Text = ""
-            Cnt.Close()
+            Cnn.Close()
             Exit Sub
          End If
       Next
@@ -131,7 +131,7 @@ Public Class FM
       ' parameter order below has to follow that column order.
       strSQLcmd = "INSERT INTO Family VALUES (?, ?, ?, ?, ?, ?, ?)"
 
-      Cmd = New OleDbCommand(strSQLcmd, Cnt)
+      Cmd = New OleDbCommand(strSQLcmd, Cnn)
       Cmd.Parameters.AddWithValue("?", tbName.Text)
       Cmd.Parameters.AddWithValue("?", tbAdd.Text)
       Cmd.Parameters.AddWithValue("?", tbPhone.Text)
@@ -148,7 +148,7 @@ Public Class FM
       tbHN.Text = ""
       tbIns.Text = ""
       tbInsPhone.Text = ""
-      Cnt.Close()
+      Cnn.Close()
 
    End Sub
 

@@ -75,11 +75,11 @@ Public Class IH
 
         ' Holds lines per page: a 900-unit margin height over a 15-unit line height allows 60
         ' lines.
-        Dim pagenumber As Single = 0
+        Dim linesPerPage As Single = 0
         Dim lx As Single = e.MarginBounds.Left
         Dim ly As Single = e.MarginBounds.Top
         Dim linecount As Integer = 0
-        Dim lineheight As Single = 0
+        Dim yPos As Single = 0
         Dim printline As String = String.Empty
 
 
@@ -97,10 +97,10 @@ Public Class IH
         End If
 
         ' Calculate the number of lines per page.
-        pagenumber = Int(e.MarginBounds.Height / pf.GetHeight(e.Graphics))
+        linesPerPage = Int(e.MarginBounds.Height / pf.GetHeight(e.Graphics))
 
         ' Print each line of the file.
-        While linecount < pagenumber
+        While linecount < linesPerPage
             printline = file.ReadLine()   ' printline will be Nothing at end of file.
 
 
@@ -108,8 +108,8 @@ Public Class IH
                 Exit While
             End If
 
-            lineheight = ly + (linecount * pf.GetHeight(e.Graphics))
-            e.Graphics.DrawString(printline, pf, System.Drawing.Brushes.Black, lx, lineheight, New StringFormat())
+            yPos = ly + (linecount * pf.GetHeight(e.Graphics))
+            e.Graphics.DrawString(printline, pf, System.Drawing.Brushes.Black, lx, yPos, New StringFormat())
             linecount = linecount + 1
         End While
 
@@ -140,11 +140,11 @@ Public Class IH
         myconnection.Open()
         ' OLE DB binds ? placeholders by position, so parameter order matters and the name is not
         ' used.
-        Dim myCMD2010 As New OleDbCommand("SELECT * FROM Illness WHERE Family=?", myconnection)
-        myCMD2010.Parameters.AddWithValue("@Family", strFamily)
-        Dim myreader2010 As OleDbDataReader = myCMD2010.ExecuteReader()
+        Dim myCommand As New OleDbCommand("SELECT * FROM Illness WHERE Family=?", myconnection)
+        myCommand.Parameters.AddWithValue("@Family", strFamily)
+        Dim myReader As OleDbDataReader = myCommand.ExecuteReader()
         Dim x As Integer
-        Do While myreader2010.Read()
+        Do While myReader.Read()
             x = 0
             ' x counts from 0 until it exceeds 50, so this writes a 51-dash separator.
             Do
@@ -153,20 +153,20 @@ Public Class IH
             Loop Until x > 50
             strDocument = strDocument & vbCrLf
 
-            strDocument = strDocument & myreader2010("Illness").ToString & vbCrLf
-            strDocument = strDocument & myreader2010("Doctor").ToString & vbCrLf
-            strDocument = strDocument & myreader2010("Notes").ToString & vbCrLf
-            strDocument = strDocument & myreader2010("SecondDoctor").ToString & vbCrLf
-            strDocument = strDocument & myreader2010("ThirdDoctor").ToString & vbCrLf
-            strDocument = strDocument & myreader2010("Date").ToString & vbCrLf
+            strDocument = strDocument & myReader("Illness").ToString & vbCrLf
+            strDocument = strDocument & myReader("Doctor").ToString & vbCrLf
+            strDocument = strDocument & myReader("Notes").ToString & vbCrLf
+            strDocument = strDocument & myReader("SecondDoctor").ToString & vbCrLf
+            strDocument = strDocument & myReader("ThirdDoctor").ToString & vbCrLf
+            strDocument = strDocument & myReader("Date").ToString & vbCrLf
 
             ' Only the exact text Yes marks an entry as deleted.
-            If myreader2010("Delete").ToString = "Yes" Then
-                strDocument = strDocument & "Illness Deleted and was originally added on " & myreader2010("AddDate").ToString & vbCrLf
+            If myReader("Delete").ToString = "Yes" Then
+                strDocument = strDocument & "Illness Deleted and was originally added on " & myReader("AddDate").ToString & vbCrLf
             End If
 
         Loop
-        myreader2010.Close()
+        myReader.Close()
         myconnection.Close()
         ' Closes the list with the same 51-dash line, even when no entries matched.
         x = 0

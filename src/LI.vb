@@ -153,9 +153,9 @@ Public Class LI
         ' The text goes through Print.txt so pageprint can read it line by line across pages
         ' through the shared reader; each print overwrites the file.
         Dim fsPrint = New FileStream("Print.txt", FileMode.Create, FileAccess.Write)
-        Dim frPrint As New StreamWriter(fsPrint)
-        frPrint.Write(strDocument)
-        frPrint.Close()
+        Dim swPrint As New StreamWriter(fsPrint)
+        swPrint.Write(strDocument)
+        swPrint.Close()
         Try
             ' The reader must be open before Print, because the PrintPage handler reads from it.
             file = New StreamReader("Print.txt")
@@ -229,9 +229,9 @@ Public Class LI
     Private Sub btnPrintall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintAll.Click
         makemultidocument()
         Dim fsPrint = New FileStream("Print.txt", FileMode.Create, FileAccess.Write)
-        Dim frPrint As New StreamWriter(fsPrint)
-        frPrint.Write(strDocument)
-        frPrint.Close()
+        Dim swPrint As New StreamWriter(fsPrint)
+        swPrint.Write(strDocument)
+        swPrint.Close()
         Try
             file = New StreamReader("Print.txt")
             Try

@@ -30,12 +30,12 @@ Public Class LM
         Else
             Dim connection As New OleDbConnection(strCS)
             connection.Open()
-            Dim Sql As OleDbCommand
+            Dim cmd As OleDbCommand
             ' Jet OLE DB binds "?" placeholders by position, so the name given to AddWithValue is
             ' not used; parameters must be added in placeholder order.
-            Sql = New OleDbCommand("SELECT Medication FROM Medication WHERE Family=? AND Delete = 'No'", connection)
-            Sql.Parameters.AddWithValue("Family", strFamily)
-            Dim reader As OleDbDataReader = Sql.ExecuteReader
+            cmd = New OleDbCommand("SELECT Medication FROM Medication WHERE Family=? AND Delete = 'No'", connection)
+            cmd.Parameters.AddWithValue("Family", strFamily)
+            Dim reader As OleDbDataReader = cmd.ExecuteReader
             Do While reader.Read
                 lbName.Items.Add(reader.Item("Medication"))
             Loop
@@ -57,10 +57,10 @@ Public Class LM
     Private Sub lbName_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles lbName.SelectedIndexChanged
         Dim connection As New OleDbConnection(strCS)
         connection.Open()
-        Dim Sql As OleDbCommand
-        Sql = New OleDbCommand("SELECT * FROM Medication WHERE Family=? AND Delete='No'", connection)
-        Sql.Parameters.AddWithValue("Family", strFamily)
-        Dim reader As OleDbDataReader = Sql.ExecuteReader
+        Dim cmd As OleDbCommand
+        cmd = New OleDbCommand("SELECT * FROM Medication WHERE Family=? AND Delete='No'", connection)
+        cmd.Parameters.AddWithValue("Family", strFamily)
+        Dim reader As OleDbDataReader = cmd.ExecuteReader
         Do While reader.Read
             ' Rows are matched by medication name, so if two active rows share a name, the first
             ' one the reader returns fills the fields.
@@ -101,10 +101,10 @@ Public Class LM
         strDocument = strFamily & "Medication Lists  " & Today() & vbCrLf & vbCrLf
         Dim connection As New OleDbConnection(strCS)
         connection.Open()
-        Dim Sql As OleDbCommand
-        Sql = New OleDbCommand("SELECT * FROM Medication WHERE Family=? AND Delete='No'", connection)
-        Sql.Parameters.AddWithValue("Family", strFamily)
-        Dim reader As OleDbDataReader = Sql.ExecuteReader
+        Dim cmd As OleDbCommand
+        cmd = New OleDbCommand("SELECT * FROM Medication WHERE Family=? AND Delete='No'", connection)
+        cmd.Parameters.AddWithValue("Family", strFamily)
+        Dim reader As OleDbDataReader = cmd.ExecuteReader
         Do While reader.Read
             ' 0 To 50 gives a 51-dash rule before each medication.
             For j As Integer = 0 To 50
@@ -166,8 +166,8 @@ Public Class LM
     Private Sub pageprint(sender As [Object], e As PrintPageEventArgs)
         Dim count As Integer = 0
         Dim leftMargin As Single = 0
-        Dim size As Single = 0
-        Dim lines As Single = 0
+        Dim linesPerPage As Single = 0
+        Dim yPos As Single = 0
 
         Dim topMargin As Single = 0
         Dim text As String = String.Empty
@@ -186,17 +186,17 @@ Public Class LM
         topMargin = e.MarginBounds.Top
         ' This is the number of whole lines that fit on a page. For example, a margin area 900
         ' units high with a 16-unit line height gives 56 lines.
-        size = Int(e.MarginBounds.Height / pf.GetHeight(e.Graphics))
+        linesPerPage = Int(e.MarginBounds.Height / pf.GetHeight(e.Graphics))
 
-        While count < size
+        While count < linesPerPage
 
             text = file.ReadLine()
 
             If text Is Nothing Then
                 Exit While
             End If
-            lines = topMargin + (count * pf.GetHeight(e.Graphics))
-            e.Graphics.DrawString(text, pf, Brushes.Black, leftMargin, lines, New StringFormat())
+            yPos = topMargin + (count * pf.GetHeight(e.Graphics))
+            e.Graphics.DrawString(text, pf, Brushes.Black, leftMargin, yPos, New StringFormat())
             count += 1
         End While
 

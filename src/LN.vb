@@ -60,8 +60,8 @@ Public Class LN
     ''' </summary>
     Private Sub getstrFamily()
 
-        Dim fs1 As New System.IO.FileStream("Family.txt", IO.FileMode.Open, IO.FileAccess.Read)
-        Dim sr As New System.IO.StreamReader(fs1)
+        Dim fs As New System.IO.FileStream("Family.txt", IO.FileMode.Open, IO.FileAccess.Read)
+        Dim sr As New System.IO.StreamReader(fs)
 
         strFamily = sr.ReadToEnd()
         sr.Close()
@@ -318,8 +318,8 @@ Public Class LN
     Dim pages As Integer = 0
 
     Private Sub pageprint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
-        Dim Newheight As Single = 0
-        Dim lineheight As Single = 0
+        Dim yPos As Single = 0
+        Dim linesPerPage As Single = 0
         Dim count As Integer = 0
         Dim Xval As Single = e.MarginBounds.Left
         Dim Yval As Single = e.MarginBounds.Top
@@ -341,16 +341,16 @@ Public Class LN
 
         ' Lines per page is the whole number of line heights in the margin height. For example,
         ' 900 / 16 = 56.25 gives 56, and the loop then runs count 0 to 55, which is 56 lines.
-        lineheight = Int(e.MarginBounds.Height / pf.GetHeight(e.Graphics))
-        While count < lineheight
+        linesPerPage = Int(e.MarginBounds.Height / pf.GetHeight(e.Graphics))
+        While count < linesPerPage
             lline = file.ReadLine()
             If lline Is Nothing Then
                 Exit While
             End If
-            Newheight = Yval + (count * pf.GetHeight(e.Graphics))
+            yPos = Yval + (count * pf.GetHeight(e.Graphics))
             ' DrawString with a point does not wrap, so the text of a long line runs past the
             ' right margin.
-            e.Graphics.DrawString(lline, pf, System.Drawing.Brushes.Black, Xval, Newheight, New StringFormat)
+            e.Graphics.DrawString(lline, pf, System.Drawing.Brushes.Black, Xval, yPos, New StringFormat)
             count += 1
         End While
 

@@ -265,7 +265,7 @@ Public Class ListS
 
     Private Sub pageprint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
         Dim y As Single = 0
-        Dim lineSpacing As Single = 0.0F
+        Dim yPos As Single = 0.0F
         Dim leftMargin As Single = e.MarginBounds.Left
         Dim topMargin As Single = e.MarginBounds.Top
         Dim count As Integer = 0
@@ -297,8 +297,8 @@ Public Class ListS
                 Exit While
             End If
 
-            lineSpacing = topMargin + count * pf.GetHeight(e.Graphics)
-            e.Graphics.DrawString(line, pf, Brushes.Black, leftMargin, lineSpacing, New StringFormat())
+            yPos = topMargin + count * pf.GetHeight(e.Graphics)
+            e.Graphics.DrawString(line, pf, Brushes.Black, leftMargin, yPos, New StringFormat())
             count += 1
 
         End While

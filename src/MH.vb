@@ -116,7 +116,7 @@ Public Class MH
     End Sub
 
     Private Sub makemultidocument()
-        Dim cmty As OleDbCommand
+        Dim cmd As OleDbCommand
         Dim da As OleDbDataAdapter
         Dim dt As DataTable
         Dim cb As OleDbCommandBuilder
@@ -127,9 +127,9 @@ Public Class MH
         Dim cn As New OleDbConnection(strCS)
         cn.Open()
         Dim SQLstring As String = "SELECT * FROM Medication WHERE Family=?"
-        cmty = New OleDbCommand(SQLstring, cn)
-        cmty.Parameters.AddWithValue("@Family", strFamily)
-        Dim Rdr As OleDbDataReader = cmty.ExecuteReader()
+        cmd = New OleDbCommand(SQLstring, cn)
+        cmd.Parameters.AddWithValue("@Family", strFamily)
+        Dim Rdr As OleDbDataReader = cmd.ExecuteReader()
         While Rdr.Read()
             For lp = 0 To 50
                 strDocument = strDocument & "-"

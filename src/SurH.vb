@@ -30,9 +30,9 @@ Public Class SurH
         ' pageprint reads the text back one line at a time, and the open reader keeps its place
         ' from one page to the next.
         Dim fs As New FileStream("Print.txt", FileMode.Create, FileAccess.Write)
-        Dim sr As New StreamWriter(fs)
-        sr.Write(strDocument)
-        sr.Close()
+        Dim sw As New StreamWriter(fs)
+        sw.Write(strDocument)
+        sw.Close()
 
         Try
             file = New StreamReader("Print.txt")
@@ -70,9 +70,9 @@ Public Class SurH
 
     Private Sub pageprint(ByVal sender As Object, ByVal e As PrintPageEventArgs)
 
-        Dim count As Single = 0
+        Dim linesPerPage As Single = 0
         Dim yPos As Single = 0
-        Dim x As Integer = 0
+        Dim lineCount As Integer = 0
         Dim leftMargin As Single = e.MarginBounds.Left
         Dim topMargin As Single = e.MarginBounds.Top
         Dim line As String = String.Empty
@@ -90,10 +90,10 @@ Public Class SurH
         End If
 
         'Calculate the number of lines per page
-        count = Int(e.MarginBounds.Height / pf.GetHeight(e.Graphics))
+        linesPerPage = Int(e.MarginBounds.Height / pf.GetHeight(e.Graphics))
 
         'Read each line of the file
-        While x < count
+        While lineCount < linesPerPage
             line = file.ReadLine()
 
             If line Is Nothing Then
@@ -102,11 +102,11 @@ Public Class SurH
 
             ' Each line sits one font height below the last; a margin height of 900 with a font
             ' height of 18 fits 50 lines.
-            yPos = topMargin + (x * pf.GetHeight(e.Graphics))
+            yPos = topMargin + (lineCount * pf.GetHeight(e.Graphics))
 
             'Draw the string
             e.Graphics.DrawString(line, pf, Brushes.Black, leftMargin, yPos, New StringFormat)
-            x = x + 1
+            lineCount = lineCount + 1
         End While
 
         ' Another page is asked for only while the file still holds a line.
