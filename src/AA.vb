@@ -91,7 +91,7 @@ Public Class AA
         objCom.Parameters.AddWithValue("?", tbReason.Text)
         objCom.Parameters.AddWithValue("?", lblDate.Text)
         objCom.Parameters.AddWithValue("?", lblDate.Text)
-        Dim objRecEffect As Integer = objCom.ExecuteNonQuery
+        objCom.ExecuteNonQuery()
         ' The list shows the typed date, which is the same text stored in the Date column.
         lbName.Items.Add(tbDate.Text)
         tbDoctor.Text = ""

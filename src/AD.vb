@@ -140,8 +140,7 @@ Public Class AD
         ' The same date text is stored as both DateAdded and DateChanged.
         cmd.Parameters.AddWithValue("@DateAdded", lblDate.Text)
         cmd.Parameters.AddWithValue("@DateChanged", lblDate.Text)
-        Dim A As Integer
-        A = cmd.ExecuteNonQuery
+        cmd.ExecuteNonQuery()
 
         'list the new doctor name in the ListBox
         lbName.Items.Add(tbName.Text)

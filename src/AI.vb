@@ -66,11 +66,10 @@ Public Class AI
     Private Sub btnSubmit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSubmit.Click
         Dim db As New OleDbConnection(strCS)
         db.Open()
-        Dim iCount As Integer = 0
 
         ' The duplicate check compares exact, case-sensitive text against the names already
         ' listed, so it must run before the insert.
-        For x As Integer = iCount To lbName.Items.Count - 1
+        For x As Integer = 0 To lbName.Items.Count - 1
             If CStr(lbName.Items(x)) = tbIllness.Text Then
                 MsgBox("Illness already exists. Change the name or edit the information")
                 db.Close()
@@ -92,7 +91,7 @@ Public Class AI
         ' in the current culture.
         cmd.Parameters.AddWithValue("@DateAdded", lblDate.Text)
         cmd.Parameters.AddWithValue("@LastDate", lblDate.Text)
-        Dim recs As Integer = cmd.ExecuteNonQuery()
+        cmd.ExecuteNonQuery()
         ' Adding the new name here lets the next duplicate check include it.
         lbName.Items.Add(tbIllness.Text)
         tbIllness.Text = ""

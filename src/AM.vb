@@ -149,8 +149,7 @@ Public Class AM
         objCommand.Parameters.AddWithValue("@Pharmacy", tbPharmacy.Text)
         objCommand.Parameters.AddWithValue("@Date", lblDate.Text)
         objCommand.Parameters.AddWithValue("@Date2", lblDate.Text)
-        Dim intRows As Integer
-        intRows = objCommand.ExecuteNonQuery()
+        objCommand.ExecuteNonQuery()
 
         ' The new name is added to the list so that the duplicate check catches it without a
         ' reload.

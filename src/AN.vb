@@ -72,7 +72,6 @@ Public Class AN
         Dim cnADO As New OleDbConnection(strCS)
         Dim cmdADO As OleDbCommand
         Dim strsql As String
-        Dim recs As Integer
         cnADO.Open()
         Dim index As Integer = 0
         'check if exists
@@ -93,7 +92,7 @@ Public Class AN
         cmdADO.Parameters.AddWithValue("?", lblDate.Text)
         ' The date text is added twice, so two columns get the same value.
         cmdADO.Parameters.AddWithValue("?", lblDate.Text)
-        recs = cmdADO.ExecuteNonQuery
+        cmdADO.ExecuteNonQuery()
         LBName.Items.Add(tbTitle.Text)
         tbTitle.Text = ""
         rtbNotes.Clear()

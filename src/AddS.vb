@@ -74,7 +74,6 @@ Public Class AddS
         Dim MyCommand As OleDbCommand
         Dim MyConn As OleDbConnection
         Dim strSQL As String
-        Dim intReturn As Integer
 
         MyConn = New OleDbConnection(strCS)
         MyConn.Open()
@@ -102,7 +101,7 @@ Public Class AddS
         MyCommand.Parameters.AddWithValue("@ThirdDoctor", tbTDoctor.Text)
         MyCommand.Parameters.AddWithValue("@DateAdded", lblDate.Text)
         MyCommand.Parameters.AddWithValue("@DateChanged", lblDate.Text)
-        intReturn = MyCommand.ExecuteNonQuery()
+        MyCommand.ExecuteNonQuery()
 
         ' Adding the new name to the list makes later submits reject it as a duplicate too.
         lbName.Items.Add(tbSurgery.Text)

@@ -106,7 +106,6 @@ Public Class DD
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
 
-        Dim irecs As Integer
         Dim strSQL As String
         Dim n As Integer
 
@@ -136,7 +135,7 @@ Public Class DD
         objcommand.Parameters.AddWithValue("@Date", CStr(Today))
         objcommand.Parameters.AddWithValue("@WhereFamily", strFamily)
         objcommand.Parameters.AddWithValue("@WhereName", tbName.Text)
-        irecs = objcommand.ExecuteNonQuery()
+        objcommand.ExecuteNonQuery()
 
         ' Only the first list entry with that name is removed, even when more rows were updated.
         For n = 0 To lbName.Items.Count - 1

@@ -92,7 +92,6 @@ Public Class DI
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         'Declare and Connect to Database
         Dim cmd As OleDbCommand
-        Dim intRecords As Integer
         Dim i As Integer
         Dim strQuery As String
         Dim conn As New OleDbConnection(strCS)
@@ -112,7 +111,7 @@ Public Class DI
         cmd.Parameters.AddWithValue("@Date", CStr(Today))
         cmd.Parameters.AddWithValue("@WhereFamily", strFamily)
         cmd.Parameters.AddWithValue("@WhereIllness", tbIllness.Text)
-        intRecords = cmd.ExecuteNonQuery
+        cmd.ExecuteNonQuery()
 
         'remove this item from the listbox
         For i = 0 To lbName.Items.Count - 1

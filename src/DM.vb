@@ -94,7 +94,6 @@ Public Class DM
         Dim conn As New OleDb.OleDbConnection(strCS)
         conn.Open()
 
-        Dim nr As Integer
         cmd = New OleDb.OleDbCommand("UPDATE [Medication] SET [Family] = ?" & _
         ", [Medication] = ?, [Dosage] = ?" & _
             ", [Notes] = ?, [Doctor] = ?" & _
@@ -112,7 +111,7 @@ Public Class DM
         cmd.Parameters.AddWithValue("@Date", CStr(Today))
         cmd.Parameters.AddWithValue("@WhereFamily", strFamily)
         cmd.Parameters.AddWithValue("@WhereMedication", tbMed.Text)
-        nr = cmd.ExecuteNonQuery
+        cmd.ExecuteNonQuery()
             ' Removes only the first list entry with this name.
             For i = 0 To (lbName.Items.Count - 1)
                 If CStr(lbName.Items(i)) = tbMed.Text Then

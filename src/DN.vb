@@ -73,7 +73,6 @@ Public Class DN
     End Sub
     
     Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnDelete.Click
-        Dim rowsAffected As Integer
         Dim i As Integer
 
         ' The picked note's title is the key, whatever the title box was edited to.
@@ -94,7 +93,7 @@ Public Class DN
         ' marked.
         cmdd.Parameters.AddWithValue("?", tbTitle.Text)
 
-        rowsAffected = cmdd.ExecuteNonQuery
+        cmdd.ExecuteNonQuery()
 
         For i = 0 To lbName.Items.Count - 1
             If CStr(lbName.Items(i)) = tbTitle.Text Then

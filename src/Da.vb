@@ -115,7 +115,7 @@ Public Class DA
         myCommand.Parameters.AddWithValue("@WhereFamily", strFamily)
         myCommand.Parameters.AddWithValue("@WhereDoctor", tbDoctor.Text)
         myCommand.Parameters.AddWithValue("@WhereDate", tbDate.Text)
-        Dim intRowsAffected As Integer = myCommand.ExecuteNonQuery()
+        myCommand.ExecuteNonQuery()
 
         lbName.Items.RemoveAt(indexsel)
 

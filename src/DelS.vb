@@ -95,7 +95,7 @@ Public Class DelS
         Dim cmd As OleDbCommand
         Dim cn As OleDbConnection = New OleDbConnection(strCS)
         cn.Open()
-        Dim iReturn, i As Integer
+        Dim i As Integer
         Dim strSQL As String
         ' Nine ? placeholders are bound in the order added below. Every active row with this
         ' family and surgery name is marked, and a second run matches nothing, returning 0.
@@ -121,7 +121,7 @@ Public Class DelS
         cmd.Parameters.AddWithValue("@Date", CStr(Today))
         cmd.Parameters.AddWithValue("@WhereFamily", strFamily)
         cmd.Parameters.AddWithValue("@WhereSurgery", tbSurgery.Text)
-        iReturn = cmd.ExecuteNonQuery
+        cmd.ExecuteNonQuery()
 
         ' Only the first list entry with this name is removed.
         For i = 0 To lbName.Items.Count - 1

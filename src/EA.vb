@@ -121,7 +121,6 @@ Public Class EA
     Private Sub btnSubmit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSubmit.Click
         'Conect to the database and record the updates
         Dim cmd As OleDbCommand
-        Dim intRecords As Integer
         Dim strUpdate As String
         Dim cn As New OleDbConnection(strCS)
         cn.Open()
@@ -149,7 +148,7 @@ Public Class EA
         cmd.Parameters.AddWithValue("?", CStr(intID))
 
         'Perform the sql query by executing the command
-        intRecords = cmd.ExecuteNonQuery()
+        cmd.ExecuteNonQuery()
         If lbName.SelectedIndex >= 0 Then lbName.Items(lbName.SelectedIndex) = tbDate.Text
 
         tbDoctor.Text = ""

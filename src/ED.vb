@@ -83,7 +83,6 @@ Public Class ED
         Dim intNameCount As Integer
         Dim objCommand As OleDbCommand
         Dim objConnection As New OleDbConnection(strCS)
-        Dim intRecordsAffected As Integer
         Dim strSQL As String
 
         objConnection.Open()
@@ -120,7 +119,7 @@ Public Class ED
         objCommand.Parameters.AddWithValue("?", strFamily)
         objCommand.Parameters.AddWithValue("?", If(lbName.SelectedIndex < 0, tbName.Text, lbName.SelectedItem))
 
-        intRecordsAffected = objCommand.ExecuteNonQuery()
+        objCommand.ExecuteNonQuery()
         If lbName.SelectedIndex >= 0 Then lbName.Items(lbName.SelectedIndex) = tbName.Text
 
         tbName.Text = "" : tbAdd1.Text = "" : tbAdd2.Text = "" : tbPhone.Text = "" : tbType.Text = "" : lblDate.Text = ""

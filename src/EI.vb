@@ -70,7 +70,6 @@ Public Class EI
     Private Sub btnSubmit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSubmit.Click
         Dim conn As OleDbConnection = New OleDbConnection(strCS)
         conn.Open()
-        Dim count As Integer
         Dim icount As Integer = 0
         ' The picked entry and the other entries equal to the entered illness must come to exactly
         ' one, so the picked illness may keep its name or take a new one, but not another's. With
@@ -98,7 +97,7 @@ Public Class EI
         cmd.Parameters.AddWithValue("@Date", CStr(Today))
         cmd.Parameters.AddWithValue("@WhereFamily", strFamily)
         cmd.Parameters.AddWithValue("@WhereIllness", If(lbName.SelectedIndex < 0, tbIllness.Text, lbName.SelectedItem))
-        count = cmd.ExecuteNonQuery
+        cmd.ExecuteNonQuery()
         If lbName.SelectedIndex >= 0 Then lbName.Items(lbName.SelectedIndex) = tbIllness.Text
         tbIllness.Text = ""
         tbDoctor.Text = ""

@@ -70,7 +70,7 @@ Public Class EM
     Private Sub btnSubmit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSubmit.Click
         Dim cn As OleDbConnection
         Dim cmd As OleDbCommand
-        Dim rows, count As Integer
+        Dim count As Integer
         Dim strSQL As String
         cn = New OleDbConnection(strCS)
         cn.Open()
@@ -110,7 +110,7 @@ Public Class EM
             cmd.Parameters.AddWithValue("@WhereFamily", strFamily)
             ' The WHERE uses the picked entry's stored name, or the typed one when none is picked.
             cmd.Parameters.AddWithValue("@WhereMedication", If(lbName.SelectedIndex < 0, tbMed.Text, lbName.SelectedItem))
-            rows = cmd.ExecuteNonQuery()
+            cmd.ExecuteNonQuery()
             If lbName.SelectedIndex >= 0 Then lbName.Items(lbName.SelectedIndex) = tbMed.Text
             tbMed.Text = ""
             tbDosage.Text = ""

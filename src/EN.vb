@@ -85,7 +85,6 @@ Public Class EN
         ' Update record in database
 
         Dim strSQL As String
-        Dim intNoRecords As Integer
         Dim objConnection As OleDbConnection
         Dim objCommand As OleDbCommand
 
@@ -107,7 +106,7 @@ Public Class EN
         objCommand.Parameters.AddWithValue("@WhereTitle", If(lbName.SelectedIndex < 0, tbTitle.Text, lbName.SelectedItem))
 
         ' Every undeleted note of this member with that title is updated, not just one.
-        intNoRecords = objCommand.ExecuteNonQuery
+        objCommand.ExecuteNonQuery()
         If lbName.SelectedIndex >= 0 Then lbName.Items(lbName.SelectedIndex) = tbTitle.Text
         tbTitle.Text = ""
         rtbNotes.Clear()

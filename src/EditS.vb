@@ -89,14 +89,12 @@ Public Class EditS
     Private Sub btnSubmit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSubmit.Click
         Dim NumberEqual As Integer
         Dim MyConnection As OleDbConnection, MyCommand As OleDbCommand
-        Dim MyNumber As Integer
         Dim strQuery As String
 
         MyConnection = New OleDbConnection(strCS)
         MyConnection.Open()
 
-        Dim counter As Integer = 0
-        For index As Integer = counter To lbName.Items.Count - 1 Step 1
+        For index As Integer = 0 To lbName.Items.Count - 1 Step 1
             If CStr(lbName.Items(index)) = tbSurgery.Text OrElse index = lbName.SelectedIndex Then
                 NumberEqual = NumberEqual + 1
             End If
@@ -127,7 +125,7 @@ Public Class EditS
         MyCommand.Parameters.AddWithValue("?", CStr(Today()))
         MyCommand.Parameters.AddWithValue("?", strFamily)
         MyCommand.Parameters.AddWithValue("?", If(lbName.SelectedIndex < 0, tbSurgery.Text, lbName.SelectedItem))
-        MyNumber = MyCommand.ExecuteNonQuery()
+        MyCommand.ExecuteNonQuery()
         If lbName.SelectedIndex >= 0 Then lbName.Items(lbName.SelectedIndex) = tbSurgery.Text
 
         tbSurgery.Text = ""

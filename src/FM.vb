@@ -86,10 +86,8 @@ Public Class FM
    End Sub
    Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
 
-      Dim intAdds As Integer
       Dim Cmd As OleDbCommand
       Dim strSQLcmd As String
-      Dim rowsaffected As Integer
       Dim Cnn As OleDbConnection
 
 
@@ -115,7 +113,7 @@ Public Class FM
             Cmd.Parameters.AddWithValue("?", tbIns.Text)
             Cmd.Parameters.AddWithValue("?", tbInsPhone.Text)
             Cmd.Parameters.AddWithValue("?", tbName.Text)
-            rowsaffected = Cmd.ExecuteNonQuery
+            Cmd.ExecuteNonQuery()
             tbName.Text = ""
             tbAdd.Text = ""
             tbWork.Text = ""
@@ -139,7 +137,7 @@ Public Class FM
       Cmd.Parameters.AddWithValue("?", tbHN.Text)
       Cmd.Parameters.AddWithValue("?", tbIns.Text)
       Cmd.Parameters.AddWithValue("?", tbInsPhone.Text)
-      intAdds = Cmd.ExecuteNonQuery
+      Cmd.ExecuteNonQuery()
       lbName.Items.Add(tbName.Text)
       tbName.Text = ""
       tbAdd.Text = ""

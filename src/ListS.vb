@@ -120,7 +120,6 @@ Public Class ListS
         '           (1) Put file header in document
         '           (2) Put in header divider line
         '           (3) Print information for single entry
-        Dim txtResult As String
         Dim intI As Integer
         '
         strDocument = ""
@@ -134,23 +133,17 @@ Public Class ListS
         Next
         strDocument = strDocument & vbCrLf
         '
-        txtResult = tbSurgery.Text
-        strDocument = strDocument & txtResult & vbCrLf
+        strDocument = strDocument & tbSurgery.Text & vbCrLf
         '
-        txtResult = tbDoctor.Text
-        strDocument = strDocument & txtResult & vbCrLf
+        strDocument = strDocument & tbDoctor.Text & vbCrLf
         '
-        txtResult = rtbNotes.Text
-        strDocument = strDocument & txtResult & vbCrLf
+        strDocument = strDocument & rtbNotes.Text & vbCrLf
         '
-        txtResult = tbSDoctor.Text
-        strDocument = strDocument & txtResult & vbCrLf
+        strDocument = strDocument & tbSDoctor.Text & vbCrLf
         '
-        txtResult = tbTDoctor.Text
-        strDocument = strDocument & txtResult & vbCrLf
+        strDocument = strDocument & tbTDoctor.Text & vbCrLf
         '
-        txtResult = lblDate.Text
-        strDocument = strDocument & txtResult & vbCrLf
+        strDocument = strDocument & lblDate.Text & vbCrLf
         '
         For intI = 0 To 39
             strDocument = strDocument & "-"
@@ -264,7 +257,6 @@ Public Class ListS
     End Sub
 
     Private Sub pageprint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
-        Dim y As Single = 0
         Dim yPos As Single = 0.0F
         Dim leftMargin As Single = e.MarginBounds.Left
         Dim topMargin As Single = e.MarginBounds.Top

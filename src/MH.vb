@@ -117,9 +117,6 @@ Public Class MH
 
     Private Sub makemultidocument()
         Dim cmd As OleDbCommand
-        Dim da As OleDbDataAdapter
-        Dim dt As DataTable
-        Dim cb As OleDbCommandBuilder
         Dim lp As Integer
         strDocument = ""
         strDocument = strFamily & "Medication List  " & Today & vbNewLine & vbNewLine
